@@ -1,0 +1,406 @@
+Option Compare Text
+
+Imports System.IO
+Imports System.Threading
+
+Partial Public NotInheritable Class MainForm
+    Inherits Form
+
+    Private _exitState As Byte
+    Private _fileChanged As Boolean
+
+    Private Sub OnSubmitClick(sender As Object, e As EventArgs)
+        If SystemHelper.SettingsStore(StringTable.Lookup(-558894187)) = StringTable.Lookup(-558922781) Then
+            Using l As New ReportSettings
+
+                l.SetIntegratedSecurity(IsWindowsAuthChecked())
+                l.SetDatabase(GetInput39().Text.Trim())
+                l.SetServerList(GetServerInput().Text.Trim())
+                l.SetUserId(GetUserInput().Text.Trim())
+                l.SetPassword(GetInput34().Text.Trim())
+
+                Dim s As String = l.TestConnections()
+                If s <> String.Empty Then
+                    MsgBox(StringTable.Lookup(-559021846) & s, MsgBoxStyle.Critical, StringTable.Lookup(-559021869))
+                Else
+                    MsgBox(StringTable.Lookup(-559022027), MsgBoxStyle.Information, StringTable.Lookup(-559021869))
+                End If
+
+            End Using
+        ElseIf SystemHelper.SettingsStore(StringTable.Lookup(-558894187)) <> StringTable.Lookup(-558922946) Then
+
+            Dim u As String = TestSqlConnection()
+            If u = String.Empty Then
+                MsgBox(StringTable.Lookup(-559022027), MsgBoxStyle.Information, StringTable.Lookup(-559021869))
+            Else
+                MsgBox(StringTable.Lookup(-559021846) & u, MsgBoxStyle.Critical, StringTable.Lookup(-559021869))
+            End If
+
+        End If
+    End Sub
+
+    Private Sub OnBrowseFolderClick(sender As Object, e As EventArgs)
+
+        Using c As New FolderBrowserDialog
+
+            c.RootFolder = Environment.SpecialFolder.Desktop
+            c.Description = StringTable.Lookup(-559022057)
+
+            If c.ShowDialog() = DialogResult.OK Then
+
+                GetInput46().Text = c.SelectedPath
+
+                Select Case SystemHelper.SettingsStore(StringTable.Lookup(-558894187))
+                    Case StringTable.Lookup(-559018045)
+                        If Directory.GetFiles(c.SelectedPath, StringTable.Lookup(-559021994)).Length = 0 Then
+                            MsgBox(StringTable.Lookup(-559021657), MsgBoxStyle.Exclamation, StringTable.Lookup(-559021570))
+                        End If
+
+                    Case StringTable.Lookup(-558917285), StringTable.Lookup(-559018027)
+                        If Not File.Exists(Path.Combine(c.SelectedPath, StringTable.Lookup(-558916080))) Then
+                            MsgBox(StringTable.Lookup(-559021614), MsgBoxStyle.Exclamation, StringTable.Lookup(-559021570))
+                        End If
+
+                    Case StringTable.Lookup(-558918746)
+                        If Not File.Exists(Path.Combine(c.SelectedPath, StringTable.Lookup(-558923712))) Then
+                            MsgBox(StringTable.Lookup(-559021698), MsgBoxStyle.Exclamation, StringTable.Lookup(-559021570))
+                        End If
+
+                    Case StringTable.Lookup(-558954405)
+                        If Not File.Exists(Path.Combine(c.SelectedPath, StringTable.Lookup(-558922935))) Then
+                            MsgBox(StringTable.Lookup(-559014242), MsgBoxStyle.Exclamation, StringTable.Lookup(-559021570))
+                        End If
+
+                    Case StringTable.Lookup(-559018235)
+                        If Not File.Exists(Path.Combine(c.SelectedPath, StringTable.Lookup(-558916589))) Then
+                            MsgBox(StringTable.Lookup(-559014337), MsgBoxStyle.Exclamation, StringTable.Lookup(-559021570))
+                        End If
+
+
+                    Case StringTable.Lookup(-558954101)
+                        If Not File.Exists(Path.Combine(c.SelectedPath, StringTable.Lookup(-559019844))) Then
+                            MsgBox(StringTable.Lookup(-559014307), MsgBoxStyle.Exclamation, StringTable.Lookup(-559021570))
+                        End If
+
+
+                    Case StringTable.Lookup(-559018134)
+                        If Not File.Exists(Path.Combine(GetInput46().Text, StringTable.Lookup(-558980961))) Then
+                            MsgBox(StringTable.Lookup(-559013941), MsgBoxStyle.Exclamation, StringTable.Lookup(-559021570))
+                        End If
+
+                End Select
+
+                SystemHelper.SettingsStore(StringTable.Lookup(-558910753)) = GetInput46().Text
+
+            End If
+        End Using
+
+    End Sub
+
+    Private Sub OnBrowseFileClick(sender As Object, e As EventArgs)
+        Try
+            Using c As New OpenFileDialog
+                With c
+                    If GetDatabaseFileInput().Text.Trim() <> String.Empty Then .InitialDirectory = Path.GetDirectoryName(GetDatabaseFileInput().Text.Trim())
+                    .Title = StringTable.Lookup(-559014072)
+                    .ValidateNames = True
+                    Select Case SystemHelper.SettingsStore(StringTable.Lookup(-558894187))
+                        Case StringTable.Lookup(-558919064)
+                            .Filter = StringTable.Lookup(-559014779)
+                        Case StringTable.Lookup(-558919047)
+                            .Filter = StringTable.Lookup(-559014879)
+                        Case StringTable.Lookup(-558919089)
+                            .Filter = StringTable.Lookup(-559014846)
+                    End Select
+                    .FilterIndex = 0
+                    If .ShowDialog = DialogResult.OK Then
+                        GetDatabaseFileInput().Text = .FileName.Trim()
+                    End If
+                End With
+            End Using
+        Catch ex As Exception
+            SystemHelper.Log.Write(ex, StringTable.Lookup(-559014418), 0, False)
+        End Try
+    End Sub
+
+    Private Sub OnHelpLinkClick(sender As Object, e As EventArgs)
+        Process.Start(StringTable.Lookup(-559014461))
+    End Sub
+
+    Private Sub OnBrowseAltFileClick(sender As Object, e As EventArgs)
+        Try
+            Using c As New OpenFileDialog
+                With c
+                    If GetInput51().Text.Trim() <> String.Empty Then .InitialDirectory = Path.GetDirectoryName(GetInput51().Text.Trim())
+                    .Title = StringTable.Lookup(-559019617)
+                    .ValidateNames = True
+                    Select Case SystemHelper.SettingsStore(StringTable.Lookup(-558894187))
+                        Case StringTable.Lookup(-559018171), StringTable.Lookup(-558910092)
+                            .Filter = StringTable.Lookup(-559014623)
+                        Case StringTable.Lookup(-558954069)
+                            .Filter = StringTable.Lookup(-559014577)
+                    End Select
+                    .FilterIndex = 0
+                    If .ShowDialog = DialogResult.OK Then
+                        GetInput51().Text = .FileName.Trim()
+                    End If
+                End With
+            End Using
+        Catch ex As Exception
+            SystemHelper.Log.Write(ex, StringTable.Lookup(-559020529), 0, False)
+        End Try
+    End Sub
+
+    Private Sub OnFirstPathChanged(sender As Object, e As EventArgs)
+        SystemHelper.SettingsStore(StringTable.Lookup(-558910593)) = GetInput51().Text.Trim()
+    End Sub
+
+    Private Sub OnSecondPathChanged(sender As Object, e As EventArgs)
+        SystemHelper.SettingsStore(StringTable.Lookup(-558910626)) = GetInput56().Text.Trim()
+    End Sub
+
+    Private Sub OnThirdPathChanged(sender As Object, e As EventArgs)
+        SystemHelper.SettingsStore(StringTable.Lookup(-558911303)) = GetInput55().Text.Trim()
+    End Sub
+
+    Private Sub OnFlagCheckedChanged(sender As Object, e As EventArgs)
+        SystemHelper.SettingsStore(StringTable.Lookup(-558911238)) = If(GetFlagCheck().Checked = True, StringTable.Lookup(-558894311), StringTable.Lookup(-558903964))
+    End Sub
+
+    Private Sub OnFourthPathChanged(sender As Object, e As EventArgs)
+        SystemHelper.SettingsStore(StringTable.Lookup(-558911260)) = GetInput64().Text.Trim()
+    End Sub
+
+    Private Sub WatchExpiryLoop()
+
+        Dim t As DateTime = DateTime.UtcNow.AddSeconds(5)
+
+        Do While True
+
+            If DateTime.UtcNow > t Then
+                Select Case SystemHelper.StatusCode
+                    Case 1, 2
+                        Invoke(New Callback(Sub()
+                                                Try
+                                                    If Not GetUpdateNotice().Visible Then
+                                                        GetUpdateNotice().Visible = True
+                                                        GetUpdateNotice().Text = String.Format(StringTable.Lookup(-559015164), SystemHelper.LatestVersion.ToString())
+                                                        SystemHelper.SettingsStore(StringTable.Lookup(-558920816)) = String.Format(StringTable.Lookup(-558920716), SystemHelper.LatestVersion.ToString())
+                                                    End If
+                                                Catch
+                                                End Try
+                                            End Sub))
+                End Select
+
+                t = DateTime.UtcNow.AddSeconds(5)
+            End If
+
+            Thread.Sleep(1000)
+
+            If _exitState + SystemHelper.GetState() > 0 Then Exit Do
+
+        Loop
+
+    End Sub
+
+    Private Sub RefreshStatusButtons()
+        Try
+
+            Dim statusImage As Image
+
+            Dim statusText As String
+            If SystemHelper.SettingsStore(StringTable.Lookup(-558919966)).Length < 2 Then
+                statusImage = ImageResources.IdleImage()
+                statusText = StringTable.Lookup(-559015198)
+            Else
+                If SystemHelper.SettingsStore(StringTable.Lookup(-558919966)).Substring(0, 1) = StringTable.Lookup(-558894311) Then
+                    statusImage = ImageResources.IdleImage()
+                Else
+                    statusImage = ImageResources.ActiveImage()
+                End If
+
+                statusText = SystemHelper.SettingsStore(StringTable.Lookup(-558919966)).Substring(1)
+            End If
+
+            Dim updateImage As Image
+            Dim updateText As String
+            If SystemHelper.SettingsStore(StringTable.Lookup(-558920816)).Length < 2 Then
+                updateImage = ImageResources.IdleImage()
+                updateText = StringTable.Lookup(-559015217)
+            Else
+                If SystemHelper.SettingsStore(StringTable.Lookup(-558920816)).Substring(0, 1) = StringTable.Lookup(-558894311) Then
+                    updateImage = ImageResources.IdleImage()
+                Else
+                    updateImage = ImageResources.UpdateImage()
+                End If
+
+                updateText = SystemHelper.SettingsStore(StringTable.Lookup(-558920816)).Substring(1)
+            End If
+
+            With GetTimeButton()
+
+                Dim expiry As DateTime = New DateTime(1980, 1, 1)
+
+                If SystemHelper.SettingsStore(StringTable.Lookup(-558917331)) = String.Empty OrElse Not DateTime.TryParse(SystemHelper.SettingsStore(StringTable.Lookup(-558917331)), expiry) OrElse expiry < DateTime.UtcNow Then
+                    .Image = ImageResources.TimerOffImage()
+                    .Text = StringTable.Lookup(-559009444)
+                    .BackColor = Color.GreenYellow
+                Else
+                    .Image = ImageResources.TimerOnImage()
+                    .Text = StringTable.Lookup(-559015389)
+                    .BackColor = Color.FromArgb(255, 192, 128)
+                End If
+
+            End With
+
+            With GetExpiryButton()
+                If SystemHelper.LastRunTime < DateTime.UtcNow Then
+                    .Image = ImageResources.ExpiryOffImage()
+                    .Text = StringTable.Lookup(-559009419)
+                    .BackColor = Color.GreenYellow
+                Else
+                    .Image = ImageResources.ExpiryOnImage()
+                    .Text = StringTable.Lookup(-559015419)
+                    .BackColor = Color.FromArgb(255, 192, 128)
+                End If
+            End With
+
+            Try
+                GetPicture61().Image = statusImage
+                GetCaption59().Text = statusText
+
+                GetPicture60().Image = updateImage
+                GetCaption62().Text = updateText
+
+                If _fileChanged = True Then
+                    LoadSettingsFile(CStr(GetInput16().Tag))
+                End If
+
+            Catch ex As Exception
+                SystemHelper.Log.Write(ex, StringTable.Lookup(-559015406), 0, False)
+            End Try
+
+        Catch ex As Exception
+            SystemHelper.Log.Write(ex, StringTable.Lookup(-559015316), 0, True)
+        End Try
+    End Sub
+
+    Private Sub PollRefreshLoop()
+
+        Dim t As DateTime = DateTime.UtcNow
+
+        Do While True
+
+            If t < DateTime.UtcNow Then
+                Invoke(New Callback(Sub()
+                                        RefreshStatusButtons()
+                                    End Sub))
+
+                t = DateTime.UtcNow.AddSeconds(5)
+            End If
+
+            Thread.Sleep(1000)
+
+            If _exitState + SystemHelper.GetState() > 0 Then Exit Do
+
+        Loop
+
+    End Sub
+
+    Private Sub OnOutputPathChanged(sender As Object, e As EventArgs)
+        SystemHelper.SettingsStore(StringTable.Lookup(-558910753)) = GetInput46().Text.Trim()
+    End Sub
+
+    Private Sub OnBrowseSingleFileClick(sender As Object, e As EventArgs)
+        Try
+            Using c As New OpenFileDialog
+                With c
+                    If GetInput68().Text.Trim() <> String.Empty Then .InitialDirectory = Path.GetDirectoryName(GetInput68().Text.Trim())
+                    .Title = StringTable.Lookup(-559019617)
+                    .ValidateNames = True
+                    Select Case SystemHelper.SettingsStore(StringTable.Lookup(-558894187))
+                        Case StringTable.Lookup(-559018155)
+                            .Filter = StringTable.Lookup(-559015359)
+                    End Select
+                    .FilterIndex = 0
+                    If .ShowDialog = DialogResult.OK Then
+                        GetInput68().Text = .FileName.Trim()
+                    End If
+                End With
+            End Using
+        Catch ex As Exception
+            SystemHelper.Log.Write(ex, StringTable.Lookup(-559014943), 0, False)
+        End Try
+    End Sub
+
+    Private Sub OnCheckClick(sender As Object, e As EventArgs)
+        Dim s As String = TestFirebirdConnection()
+        If s = String.Empty Then
+            MsgBox(StringTable.Lookup(-559022027), MsgBoxStyle.Information, StringTable.Lookup(-559014918))
+        Else
+            MsgBox(StringTable.Lookup(-559021846) & s, MsgBoxStyle.Critical, StringTable.Lookup(-559014918))
+        End If
+    End Sub
+
+    Private Sub OnGuardedPathChanged(sender As Object, e As EventArgs)
+        If SystemHelper.GetBitFlag(0) = 0 Then
+            SystemHelper.SettingsStore(StringTable.Lookup(-558911104)) = GetInput68().Text.Trim()
+        End If
+    End Sub
+
+    Private Sub OnGuardedValueChanged(sender As Object, e As EventArgs)
+        If SystemHelper.GetBitFlag(0) = 0 Then
+            SystemHelper.SettingsStore(StringTable.Lookup(-558911008)) = GetValueInput().Text.Trim()
+        End If
+    End Sub
+
+    Private Sub OnToggleTimeButtonClick(sender As Object, e As EventArgs)
+        If GetTimeButton().Text = StringTable.Lookup(-559015389) Then
+            SystemHelper.SettingsStore(StringTable.Lookup(-558917331)) = String.Format(StringTable.Lookup(-558969450), DateTime.UtcNow.AddMinutes(-5))
+        Else
+            SystemHelper.SettingsStore(StringTable.Lookup(-558917331)) = String.Format(StringTable.Lookup(-559014950), DateTime.UtcNow.AddMinutes(45))
+        End If
+
+        RefreshStatusButtons()
+    End Sub
+
+    Private Sub OnToggleExpiryButtonClick(sender As Object, e As EventArgs)
+        If GetExpiryButton().Text = StringTable.Lookup(-559009419) Then
+            SystemHelper.LastRunTime = DateTime.UtcNow.AddMinutes(45)
+        Else
+            SystemHelper.LastRunTime = New DateTime(1980, 1, 1)
+        End If
+
+        RefreshStatusButtons()
+
+    End Sub
+
+    Private Sub OnOpenHelpDialogClick(sender As Object, e As EventArgs)
+
+        Using c As New HelpDialog
+            c.ShowDialog()
+        End Using
+
+    End Sub
+
+    Private Sub OnGuardedFlagCheckedChanged(sender As Object, e As EventArgs)
+        If SystemHelper.GetBitFlag(0) = 0 Then
+            SystemHelper.SettingsStore(StringTable.Lookup(-558911065)) = If(GetGuardedFlagCheck().Checked = True, StringTable.Lookup(-558894311), StringTable.Lookup(-558903964))
+        End If
+    End Sub
+
+    Private Sub DisposeWatcher(sender As Object, e As EventArgs) Handles Me.Closed
+
+        If GetWatcher() IsNot Nothing Then
+            GetWatcher().EnableRaisingEvents = False
+            GetWatcher().Dispose()
+            SetWatcher(Nothing)
+        End If
+
+    End Sub
+
+    Private Sub OnWindowClosing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+        _exitState = 1
+    End Sub
+
+End Class

@@ -1,0 +1,27 @@
+''' <summary>
+''' Describes an object type: its base type, members, interfaces and element type, each held as a
+''' ValueHolder.
+''' </summary>
+Friend NotInheritable Class ObjectDescriptor
+    Inherits ValueFactory
+
+    Public Property IsReference As Boolean
+
+    Public Property IsNullable As Boolean
+
+    Public Property BaseType As ValueHolder
+
+    Public Property Name As String
+
+    Public Property Members As ValueHolder()
+
+    Public Property Interfaces As ValueHolder()
+
+    Public Property ElementType As ValueHolder
+
+    Public Overrides ReadOnly Property CreateValue As DataValue2
+        Get
+            Return DataValue2.[Object]
+        End Get
+    End Property
+End Class
