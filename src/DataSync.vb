@@ -13,8 +13,8 @@ Partial Public NotInheritable Class DataSync
   Private m_blnIsEnabled As Boolean
   Private m_strPath As String
   Private m_strFooter As String
-  Private m_lstLines As Generic.List(Of String)
-  Private m_lstSummary As Generic.List(Of String)
+  Private m_lstLines As List(Of String)
+  Private m_lstSummary As List(Of String)
   Private m_bytMode As Byte
   Private m_strQuery As String
   Private m_Connection As SQLiteConnection
@@ -30,7 +30,7 @@ Partial Public NotInheritable Class DataSync
   Public Sub New()
     'Inizializzazioni
     Me.m_blnIsCurrent = True
-    Me.m_lstLines = New Generic.List(Of String)
+    Me.m_lstLines = New List(Of String)
     Me.Initialize()
   End Sub
 

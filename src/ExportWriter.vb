@@ -16,8 +16,8 @@ Partial Public NotInheritable Class ExportWriter
   Private m_blnIsEnabled As Boolean
   Private m_strCaption As String
   Private m_strFooter As String
-  Private m_lstLines As Generic.List(Of String)
-  Private m_lstRows As Generic.List(Of String)
+  Private m_lstLines As List(Of String)
+  Private m_lstRows As List(Of String)
   Private m_bytMode As Byte
   Private m_strQuery As String
   Private m_Connection As SQLiteConnection
@@ -32,7 +32,7 @@ Partial Public NotInheritable Class ExportWriter
   Public Sub New()
     'Inizializzazioni
     Me.m_blnIsCurrent = True
-    Me.m_lstLines = New Generic.List(Of String)
+    Me.m_lstLines = New List(Of String)
   End Sub
 
 #End Region

@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Public NotInheritable Class MainForm
     Inherits System.Windows.Forms.Form
 
@@ -1063,4 +1064,87 @@ Partial Public NotInheritable Class MainForm
         Me.ResumeLayout(False)
 
     End Sub
+
+    Friend WithEvents Caption2 As Label
+    Friend WithEvents Tabs3 As TabControl
+    Friend WithEvents Tab18 As TabPage
+    Friend WithEvents Button1 As Button
+    Friend WithEvents Caption26 As Label
+    Friend WithEvents Listing21 As ListView
+    Friend WithEvents Column22 As ColumnHeader
+    Friend WithEvents Column23 As ColumnHeader
+    Friend WithEvents Column24 As ColumnHeader
+    Friend WithEvents Column25 As ColumnHeader
+    Friend WithEvents Picture20 As PictureBox
+    Friend WithEvents Caption19 As Label
+    Friend WithEvents Tab4 As TabPage
+    Friend WithEvents Group6 As GroupBox
+    Friend WithEvents ActionButton7 As Button
+    Friend WithEvents Input8 As TextBox
+    Friend WithEvents ActionButton9 As Button
+    Friend WithEvents ActionButton10 As Button
+    Friend WithEvents Input11 As TextBox
+    Friend WithEvents Caption12 As Label
+    Friend WithEvents Caption13 As Label
+    Friend WithEvents Picture14 As PictureBox
+    Friend WithEvents Tab27 As TabPage
+    Friend WithEvents ActionButton42 As Button
+    Friend WithEvents ActionButton40 As Button
+    Friend WithEvents ActionButton41 As Button
+    Friend WithEvents Caption29 As Label
+    Friend WithEvents Caption30 As Label
+    Friend WithEvents Group31 As GroupBox
+    Friend WithEvents Caption32 As Label
+    Friend WithEvents Caption33 As Label
+    Friend WithEvents Input34 As TextBox
+    Friend WithEvents Input35 As TextBox
+    Friend WithEvents Option36 As RadioButton
+    Friend WithEvents Option37 As RadioButton
+    Friend WithEvents Input38 As TextBox
+    Friend WithEvents Input39 As TextBox
+    Friend WithEvents Picture28 As PictureBox
+    Friend WithEvents Tab43 As TabPage
+    Friend WithEvents ActionButton45 As Button
+    Friend WithEvents Input46 As TextBox
+    Friend WithEvents Caption47 As Label
+    Friend WithEvents Picture44 As PictureBox
+    Friend WithEvents Tab48 As TabPage
+    Friend WithEvents CheckBox1 As CheckBox
+    Friend WithEvents Caption63 As Label
+    Friend WithEvents Input64 As TextBox
+    Friend WithEvents Caption53 As Label
+    Friend WithEvents Caption54 As Label
+    Friend WithEvents Input55 As TextBox
+    Friend WithEvents Input56 As TextBox
+    Friend WithEvents ActionButton50 As Button
+    Friend WithEvents Input51 As TextBox
+    Friend WithEvents Caption52 As Label
+    Friend WithEvents Picture49 As PictureBox
+    Friend WithEvents Tab65 As TabPage
+    Friend WithEvents CheckBox2 As CheckBox
+    Friend WithEvents Button2 As Button
+    Friend WithEvents Label1 As Label
+    Friend WithEvents TextBox1 As TextBox
+    Friend WithEvents ActionButton67 As Button
+    Friend WithEvents Input68 As TextBox
+    Friend WithEvents Label2 As Label
+    Friend WithEvents Picture66 As PictureBox
+    Friend WithEvents TabPage1 As TabPage
+    Friend WithEvents ComboBox1 As ComboBox
+    Friend WithEvents ActionButton15 As Button
+    Friend WithEvents Input16 As TextBox
+    Friend WithEvents Caption17 As Label
+    Friend WithEvents Tab57 As TabPage
+    Friend WithEvents Button3 As Button
+    Friend WithEvents Button4 As Button
+    Friend WithEvents Caption62 As Label
+    Friend WithEvents Caption59 As Label
+    Friend WithEvents Picture60 As PictureBox
+    Friend WithEvents Picture61 As PictureBox
+    Friend WithEvents Picture58 As PictureBox
+    Friend WithEvents Picture1 As PictureBox
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents Button5 As Button
+    Friend WithEvents Button6 As Button
+    Friend WithEvents Label3 As Label
 End Class

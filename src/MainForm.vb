@@ -403,4 +403,157 @@ Partial Public NotInheritable Class MainForm
         _exitState = 1
     End Sub
 
+
+    Private Delegate Sub Callback()
+
+    Private _watcher As FileSystemWatcher
+
+    Private Sub SetWatcher(ByVal watcher As FileSystemWatcher)
+        _watcher = watcher
+    End Sub
+
+    Private Function GetWatcher() As FileSystemWatcher
+        Return _watcher
+    End Function
+
+    Private Function IsWindowsAuthChecked() As Boolean
+        Return Option37.Checked
+    End Function
+
+    ''' <summary>
+    ''' Tests the server of the SQL tab; returns the failure, or String.Empty when it opened.
+    ''' </summary>
+    Private Function TestSqlConnection() As String
+        Using l As New ReportSettings
+            l.SetIntegratedSecurity(IsWindowsAuthChecked())
+            l.SetDatabase(GetInput39().Text.Trim())
+            l.SetServerList(GetServerInput().Text.Trim())
+            l.SetUserId(GetUserInput().Text.Trim())
+            l.SetPassword(GetInput34().Text.Trim())
+            Return l.TestConnections()
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Opens the Firebird database file of Input68 on this machine; returns the error message, or
+    ''' String.Empty when it opened.
+    ''' </summary>
+    Private Function TestFirebirdConnection() As String
+        Dim builder As New FirebirdSql.Data.FirebirdClient.FbConnectionStringBuilder()
+        builder.DataSource = "localhost"
+        builder.Database = GetInput68().Text.Trim()
+        builder.UserID = "SYSDBA"
+        builder.Password = GetValueInput().Text.Trim()
+        Try
+            Using cn As New FirebirdSql.Data.FirebirdClient.FbConnection(builder.ConnectionString)
+                cn.Open()
+            End Using
+            Return String.Empty
+        Catch ex As Exception
+            Return ex.Message
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Shows the text file in Input16 and watches it, so that a change marks it for reloading.
+    ''' </summary>
+    Private Sub LoadSettingsFile(ByVal filePath As String)
+        _fileChanged = False
+        GetInput16().Tag = filePath
+        GetInput16().Text = If(File.Exists(filePath), File.ReadAllText(filePath), String.Empty)
+        If GetWatcher() Is Nothing Then
+            SetWatcher(New FileSystemWatcher(Path.GetDirectoryName(filePath), Path.GetFileName(filePath)))
+            AddHandler GetWatcher().Changed, Sub() _fileChanged = True
+            GetWatcher().EnableRaisingEvents = True
+        End If
+    End Sub
+
+    Private Function GetInput39() As TextBox
+        Return Input39
+    End Function
+
+    Private Function GetServerInput() As TextBox
+        Return Input38
+    End Function
+
+    Private Function GetUserInput() As TextBox
+        Return Input35
+    End Function
+
+    Private Function GetInput34() As TextBox
+        Return Input34
+    End Function
+
+    Private Function GetInput46() As TextBox
+        Return Input46
+    End Function
+
+    Private Function GetDatabaseFileInput() As TextBox
+        Return Input11
+    End Function
+
+    Private Function GetInput51() As TextBox
+        Return Input51
+    End Function
+
+    Private Function GetInput56() As TextBox
+        Return Input56
+    End Function
+
+    Private Function GetInput55() As TextBox
+        Return Input55
+    End Function
+
+    Private Function GetInput64() As TextBox
+        Return Input64
+    End Function
+
+    Private Function GetInput68() As TextBox
+        Return Input68
+    End Function
+
+    Private Function GetInput16() As TextBox
+        Return Input16
+    End Function
+
+    Private Function GetFlagCheck() As CheckBox
+        Return CheckBox1
+    End Function
+
+    Private Function GetGuardedFlagCheck() As CheckBox
+        Return CheckBox2
+    End Function
+
+    Private Function GetValueInput() As TextBox
+        Return TextBox1
+    End Function
+
+    Private Function GetUpdateNotice() As Label
+        Return Label3
+    End Function
+
+    Private Function GetTimeButton() As Button
+        Return Button4
+    End Function
+
+    Private Function GetExpiryButton() As Button
+        Return Button3
+    End Function
+
+    Private Function GetPicture61() As PictureBox
+        Return Picture61
+    End Function
+
+    Private Function GetPicture60() As PictureBox
+        Return Picture60
+    End Function
+
+    Private Function GetCaption59() As Label
+        Return Caption59
+    End Function
+
+    Private Function GetCaption62() As Label
+        Return Caption62
+    End Function
+
 End Class

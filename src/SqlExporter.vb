@@ -266,7 +266,7 @@ Public NotInheritable Class SqlExporter : Implements IDisposable
 
         Catch ex As Exception
             ' The partly written file is left in place.
-            SystemHelper.Log.chw(ex, StringTable.Lookup(-558906038), 0, False)
+            SystemHelper.Log.Write(ex, StringTable.Lookup(-558906038), 0, False)
         End Try
 
         Return RecordCount

@@ -9,7 +9,7 @@ Partial Public NotInheritable Class SqlScript
   Private m_ReplicaCommand As SQLiteCommand
   Private m_ExtractScenariCommand As SQLiteCommand
   Private m_ScenariCommand As SQLiteCommand
-  Private m_lstLines As Generic.List(Of String)
+  Private m_lstLines As List(Of String)
   Private m_DBVersion As Byte
   Private m_strPrefix As String
   Private m_strSuffix As String
@@ -20,7 +20,7 @@ Partial Public NotInheritable Class SqlScript
 
   Public Sub New()
     'Inizializzazioni
-    Me.m_lstLines = New Generic.List(Of String)
+    Me.m_lstLines = New List(Of String)
 
     Me.m_Connection = Nothing
     Me.m_ReplicaCommand = Nothing

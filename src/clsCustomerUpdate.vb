@@ -28,7 +28,7 @@ Public NotInheritable Class clsCustomerUpdate
                 Me._customer_records = DirectCast(binaryFormatter.Deserialize(New MemoryStream(fileReader)), Dictionary(Of Integer, clsCustomerRecord))
             End If
         Catch ex As Exception
-            SystemHelper.Log.UserMessage(ex, StringTable.Lookup(-558917350), 0, True)
+            SystemHelper.Log.Write(ex, StringTable.Lookup(-558917350), 0, True)
             Me._customer_records = New Dictionary(Of Integer, clsCustomerRecord)()
         End Try
     End Sub
@@ -91,9 +91,9 @@ Public NotInheritable Class clsCustomerUpdate
 
         Catch ex As Exception
             If (strErr = String.Empty) Then
-                SystemHelper.Log.UserMessage(ex, StringTable.Lookup(-558917645), 0, True)
+                SystemHelper.Log.Write(ex, StringTable.Lookup(-558917645), 0, True)
             Else
-                SystemHelper.Log.UserMessage(ex, strErr, 0, True)
+                SystemHelper.Log.Write(ex, strErr, 0, True)
             End If
         End Try
 
@@ -152,9 +152,9 @@ Public NotInheritable Class clsCustomerUpdate
 
         Catch ex As Exception
             If (strErr = String.Empty) Then
-                SystemHelper.Log.UserMessage(ex, StringTable.Lookup(-558919129), 0, True)
+                SystemHelper.Log.Write(ex, StringTable.Lookup(-558919129), 0, True)
             Else
-                SystemHelper.Log.UserMessage(ex, strErr, 0, True)
+                SystemHelper.Log.Write(ex, strErr, 0, True)
             End If
         End Try
 
@@ -215,9 +215,9 @@ Public NotInheritable Class clsCustomerUpdate
 
         Catch ex As Exception
             If (strErr = String.Empty) Then
-                SystemHelper.Log.UserMessage(ex, StringTable.Lookup(-558919288), 0, True)
+                SystemHelper.Log.Write(ex, StringTable.Lookup(-558919288), 0, True)
             Else
-                SystemHelper.Log.UserMessage(ex, strErr, 0, True)
+                SystemHelper.Log.Write(ex, strErr, 0, True)
             End If
         End Try
 
@@ -311,9 +311,9 @@ Public NotInheritable Class clsCustomerUpdate
                 Save_CustomerMatch_InFile_Format()
 
                 Using ftpTransfer As New FtpConnection()
-                    ftpTransfer.Host = SystemHelper.Notifier.GetSetting(StringTable.Lookup(-558909815))
-                    ftpTransfer.User = SystemHelper.Notifier.GetSetting(StringTable.Lookup(-558928235))
-                    ftpTransfer.Password = SystemHelper.Notifier.GetSetting(StringTable.Lookup(-558928150))
+                    ftpTransfer.Host = SystemHelper.Notifier.GetValue(StringTable.Lookup(-558909815))
+                    ftpTransfer.User = SystemHelper.Notifier.GetValue(StringTable.Lookup(-558928235))
+                    ftpTransfer.Password = SystemHelper.Notifier.GetValue(StringTable.Lookup(-558928150))
                     ftpTransfer.InvokeFactory(strEmailFile)
                 End Using
             End If
@@ -327,7 +327,7 @@ Public NotInheritable Class clsCustomerUpdate
             Loop
 
         Catch ex As Exception
-            SystemHelper.Log.UserMessage(ex, StringTable.Lookup(-558928339), 0, True)
+            SystemHelper.Log.Write(ex, StringTable.Lookup(-558928339), 0, True)
         End Try
 
     End Sub
@@ -347,7 +347,7 @@ Public NotInheritable Class clsCustomerUpdate
             End Using
 
         Catch e1 As Exception
-            SystemHelper.Log.UserMessage(e1, StringTable.Lookup(-558928369), 0, True)
+            SystemHelper.Log.Write(e1, StringTable.Lookup(-558928369), 0, True)
         End Try
 
     End Sub

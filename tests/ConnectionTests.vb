@@ -1,0 +1,27 @@
+Public Class ConnectionTests
+
+    <Fact>
+    Public Sub TestConnectionsReportsEachServerThatIsNotThere()
+        Using settings As New ReportSettings
+            settings.SetIntegratedSecurity(False)
+            settings.SetDatabase("master")
+            settings.SetServerList("127.0.0.1; 127.0.0.1")
+            settings.SetUserId("sa")
+            settings.SetPassword("secret")
+            Dim failures As String() = settings.TestConnections().Split({Environment.NewLine}, StringSplitOptions.RemoveEmptyEntries)
+            Assert.Equal(2, failures.Length)
+            Assert.All(failures, Sub(line) Assert.StartsWith("127.0.0.1: ", line))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FirebirdTestReportsAServerThatIsNotThere()
+        Using form As New MainForm
+            form.Input68.Text = "/tmp/none.fdb"
+            form.TextBox1.Text = "masterkey"
+            Dim result As String = CStr(Reflect.CallPrivate(form, "TestFirebirdConnection"))
+            Assert.NotEqual(String.Empty, result)
+        End Using
+    End Sub
+
+End Class
