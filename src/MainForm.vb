@@ -9,7 +9,7 @@ Partial Public NotInheritable Class MainForm
     Private _exitState As Byte
     Private _fileChanged As Boolean
 
-    Private Sub OnSubmitClick(sender As Object, e As EventArgs)
+    Private Sub OnSubmitClick(sender As Object, e As EventArgs) Handles ActionButton42.Click
         If SystemHelper.SettingsStore(StringTable.Lookup(-558894187)) = StringTable.Lookup(-558922781) Then
             Using l As New ReportSettings
 
@@ -39,7 +39,7 @@ Partial Public NotInheritable Class MainForm
         End If
     End Sub
 
-    Private Sub OnBrowseFolderClick(sender As Object, e As EventArgs)
+    Private Sub OnBrowseFolderClick(sender As Object, e As EventArgs) Handles ActionButton45.Click
 
         Using c As New FolderBrowserDialog
 
@@ -97,7 +97,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnBrowseFileClick(sender As Object, e As EventArgs)
+    Private Sub OnBrowseFileClick(sender As Object, e As EventArgs) Handles ActionButton10.Click
         Try
             Using c As New OpenFileDialog
                 With c
@@ -123,11 +123,11 @@ Partial Public NotInheritable Class MainForm
         End Try
     End Sub
 
-    Private Sub OnHelpLinkClick(sender As Object, e As EventArgs)
+    Private Sub OnHelpLinkClick(sender As Object, e As EventArgs) Handles Picture1.Click
         Process.Start(StringTable.Lookup(-559014461))
     End Sub
 
-    Private Sub OnBrowseAltFileClick(sender As Object, e As EventArgs)
+    Private Sub OnBrowseAltFileClick(sender As Object, e As EventArgs) Handles ActionButton50.Click
         Try
             Using c As New OpenFileDialog
                 With c
@@ -151,23 +151,23 @@ Partial Public NotInheritable Class MainForm
         End Try
     End Sub
 
-    Private Sub OnFirstPathChanged(sender As Object, e As EventArgs)
+    Private Sub OnFirstPathChanged(sender As Object, e As EventArgs) Handles Input51.TextChanged
         SystemHelper.SettingsStore(StringTable.Lookup(-558910593)) = GetInput51().Text.Trim()
     End Sub
 
-    Private Sub OnSecondPathChanged(sender As Object, e As EventArgs)
+    Private Sub OnSecondPathChanged(sender As Object, e As EventArgs) Handles Input56.TextChanged
         SystemHelper.SettingsStore(StringTable.Lookup(-558910626)) = GetInput56().Text.Trim()
     End Sub
 
-    Private Sub OnThirdPathChanged(sender As Object, e As EventArgs)
+    Private Sub OnThirdPathChanged(sender As Object, e As EventArgs) Handles Input55.TextChanged
         SystemHelper.SettingsStore(StringTable.Lookup(-558911303)) = GetInput55().Text.Trim()
     End Sub
 
-    Private Sub OnFlagCheckedChanged(sender As Object, e As EventArgs)
+    Private Sub OnFlagCheckedChanged(sender As Object, e As EventArgs) Handles CheckBox1.CheckedChanged
         SystemHelper.SettingsStore(StringTable.Lookup(-558911238)) = If(GetFlagCheck().Checked = True, StringTable.Lookup(-558894311), StringTable.Lookup(-558903964))
     End Sub
 
-    Private Sub OnFourthPathChanged(sender As Object, e As EventArgs)
+    Private Sub OnFourthPathChanged(sender As Object, e As EventArgs) Handles Input64.TextChanged
         SystemHelper.SettingsStore(StringTable.Lookup(-558911260)) = GetInput64().Text.Trim()
     End Sub
 
@@ -307,11 +307,11 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnOutputPathChanged(sender As Object, e As EventArgs)
+    Private Sub OnOutputPathChanged(sender As Object, e As EventArgs) Handles Input46.TextChanged
         SystemHelper.SettingsStore(StringTable.Lookup(-558910753)) = GetInput46().Text.Trim()
     End Sub
 
-    Private Sub OnBrowseSingleFileClick(sender As Object, e As EventArgs)
+    Private Sub OnBrowseSingleFileClick(sender As Object, e As EventArgs) Handles ActionButton67.Click
         Try
             Using c As New OpenFileDialog
                 With c
@@ -333,7 +333,7 @@ Partial Public NotInheritable Class MainForm
         End Try
     End Sub
 
-    Private Sub OnCheckClick(sender As Object, e As EventArgs)
+    Private Sub OnCheckClick(sender As Object, e As EventArgs) Handles Button2.Click
         Dim s As String = TestFirebirdConnection()
         If s = String.Empty Then
             MsgBox(StringTable.Lookup(-559022027), MsgBoxStyle.Information, StringTable.Lookup(-559014918))
@@ -342,19 +342,19 @@ Partial Public NotInheritable Class MainForm
         End If
     End Sub
 
-    Private Sub OnGuardedPathChanged(sender As Object, e As EventArgs)
+    Private Sub OnGuardedPathChanged(sender As Object, e As EventArgs) Handles Input68.TextChanged
         If SystemHelper.GetBitFlag(0) = 0 Then
             SystemHelper.SettingsStore(StringTable.Lookup(-558911104)) = GetInput68().Text.Trim()
         End If
     End Sub
 
-    Private Sub OnGuardedValueChanged(sender As Object, e As EventArgs)
+    Private Sub OnGuardedValueChanged(sender As Object, e As EventArgs) Handles TextBox1.TextChanged
         If SystemHelper.GetBitFlag(0) = 0 Then
             SystemHelper.SettingsStore(StringTable.Lookup(-558911008)) = GetValueInput().Text.Trim()
         End If
     End Sub
 
-    Private Sub OnToggleTimeButtonClick(sender As Object, e As EventArgs)
+    Private Sub OnToggleTimeButtonClick(sender As Object, e As EventArgs) Handles Button4.Click
         If GetTimeButton().Text = StringTable.Lookup(-559015389) Then
             SystemHelper.SettingsStore(StringTable.Lookup(-558917331)) = String.Format(StringTable.Lookup(-558969450), DateTime.UtcNow.AddMinutes(-5))
         Else
@@ -364,7 +364,7 @@ Partial Public NotInheritable Class MainForm
         RefreshStatusButtons()
     End Sub
 
-    Private Sub OnToggleExpiryButtonClick(sender As Object, e As EventArgs)
+    Private Sub OnToggleExpiryButtonClick(sender As Object, e As EventArgs) Handles Button3.Click
         If GetExpiryButton().Text = StringTable.Lookup(-559009419) Then
             SystemHelper.LastRunTime = DateTime.UtcNow.AddMinutes(45)
         Else
@@ -375,7 +375,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnOpenHelpDialogClick(sender As Object, e As EventArgs)
+    Private Sub OnOpenHelpDialogClick(sender As Object, e As EventArgs) Handles Button1.Click
 
         Using c As New HelpDialog
             c.ShowDialog()
@@ -383,7 +383,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnGuardedFlagCheckedChanged(sender As Object, e As EventArgs)
+    Private Sub OnGuardedFlagCheckedChanged(sender As Object, e As EventArgs) Handles CheckBox2.CheckedChanged
         If SystemHelper.GetBitFlag(0) = 0 Then
             SystemHelper.SettingsStore(StringTable.Lookup(-558911065)) = If(GetGuardedFlagCheck().Checked = True, StringTable.Lookup(-558894311), StringTable.Lookup(-558903964))
         End If
@@ -403,6 +403,35 @@ Partial Public NotInheritable Class MainForm
         _exitState = 1
     End Sub
 
+
+    Private _loops As Thread()
+
+    ''' <summary>
+    ''' Shows the stored settings again, starts the two loops and shows the program's log.
+    ''' </summary>
+    Private Sub OnFormLoad(sender As Object, e As EventArgs) Handles Me.Load
+        GetInput51().Text = SystemHelper.SettingsStore(StringTable.Lookup(-558910593))
+        GetInput56().Text = SystemHelper.SettingsStore(StringTable.Lookup(-558910626))
+        GetInput55().Text = SystemHelper.SettingsStore(StringTable.Lookup(-558911303))
+        GetInput64().Text = SystemHelper.SettingsStore(StringTable.Lookup(-558911260))
+        GetInput46().Text = SystemHelper.SettingsStore(StringTable.Lookup(-558910753))
+        GetInput68().Text = SystemHelper.SettingsStore(StringTable.Lookup(-558911104))
+        GetValueInput().Text = SystemHelper.SettingsStore(StringTable.Lookup(-558911008))
+        GetFlagCheck().Checked = SystemHelper.SettingsStore(StringTable.Lookup(-558911238)) = StringTable.Lookup(-558894311)
+        GetGuardedFlagCheck().Checked = SystemHelper.SettingsStore(StringTable.Lookup(-558911065)) = StringTable.Lookup(-558894311)
+
+        _loops = {New Thread(AddressOf WatchExpiryLoop), New Thread(AddressOf PollRefreshLoop)}
+        For Each t As Thread In _loops
+            t.IsBackground = True
+            t.Start()
+        Next
+
+        LoadSettingsFile(SystemHelper.Log.FilePath)
+    End Sub
+
+    Private Sub OnCloseClick(sender As Object, e As EventArgs) Handles Button5.Click
+        Close()
+    End Sub
 
     Private Delegate Sub Callback()
 

@@ -1,0 +1,26 @@
+Public Class ItemPickerFormTests
+
+    <Fact>
+    Public Sub OkTakesTheSelectedItemAndCancelClearsIt()
+        Using picker As New ItemPickerForm
+            picker.lbFields.Items.AddRange({"CustomerId", "Email"})
+            picker.Show()
+            picker.lbFields.SelectedIndex = 1
+            picker.OkButton.PerformClick()
+            Assert.Equal("Email", SystemHelper.DataPath)
+        End Using
+        Using picker As New ItemPickerForm
+            picker.Show()
+            picker.btnCancel.PerformClick()
+            Assert.Equal(String.Empty, SystemHelper.DataPath)
+        End Using
+        SystemHelper.DataPath = "kept"
+        Using picker As New ItemPickerForm
+            picker.Show()
+            picker.OkButton.PerformClick()
+            Assert.Equal(String.Empty, SystemHelper.DataPath)
+            Assert.True(picker.IsDisposed)
+        End Using
+    End Sub
+
+End Class
