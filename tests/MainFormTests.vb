@@ -102,7 +102,7 @@ Public Class MainFormTests
     <Fact>
     Public Sub AChangeToTheLogReloadsTheFilePage()
         Using form As MainForm = Shown()
-            Assert.Equal(SystemHelper.Log.FilePath, form.Input16.Tag)
+            Assert.Equal(Of Object)(SystemHelper.Log.FilePath, form.Input16.Tag)
             Dim marker As String = Guid.NewGuid().ToString()
             SystemHelper.Log.Write(New InvalidOperationException(marker), "test", 0, False)
             Assert.True(PumpUntil(Function() form.Input16.Text.Contains(marker), 15))
