@@ -45,12 +45,13 @@ Partial Public NotInheritable Class ReportSettings
 #End Region
 
   ''' <summary>
-  ''' Opens a connection to each server of the list, separated by commas or semicolons, and returns
-  ''' one line for each server that failed, or String.Empty when every one opened.
+  ''' Opens a connection to each server of the list, separated by semicolons (a comma belongs to
+  ''' SQL Server's host,port), each tried as given, and returns one line for each server that
+  ''' failed, or String.Empty when every one opened.
   ''' </summary>
   Public Function TestConnections() As String
     Dim sb As New System.Text.StringBuilder()
-    For Each server As String In Me.m_strServerList.Split({","c, ";"c}, StringSplitOptions.RemoveEmptyEntries)
+    For Each server As String In Me.m_strServerList.Split(";"c)
       Dim builder As New SqlClient.SqlConnectionStringBuilder()
       builder.DataSource = server.Trim()
       builder.InitialCatalog = Me.m_strDatabase

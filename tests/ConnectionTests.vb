@@ -1,16 +1,17 @@
 Public Class ConnectionTests
 
     <Fact>
-    Public Sub TestConnectionsReportsEachServerThatIsNotThere()
+    Public Sub TestConnectionsReportsEachServerWithItsPort()
         Using settings As New ReportSettings
             settings.SetIntegratedSecurity(False)
             settings.SetDatabase("master")
-            settings.SetServerList("127.0.0.1; 127.0.0.1")
+            settings.SetServerList("127.0.0.1,1;127.0.0.1,2")
             settings.SetUserId("sa")
             settings.SetPassword("secret")
             Dim failures As String() = settings.TestConnections().Split({Environment.NewLine}, StringSplitOptions.RemoveEmptyEntries)
             Assert.Equal(2, failures.Length)
-            Assert.All(failures, Sub(line) Assert.StartsWith("127.0.0.1: ", line))
+            Assert.StartsWith("127.0.0.1,1: ", failures(0))
+            Assert.StartsWith("127.0.0.1,2: ", failures(1))
         End Using
     End Sub
 
