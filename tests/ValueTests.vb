@@ -20,6 +20,7 @@ Public Class ValueTests
     Public Sub IntPtrAssignConvertsByKind()
         Dim target As New IntPtrValue
         Assert.Equal(New IntPtr(42), DirectCast(target.Assign(ValueWrapperFactory.WrapValue(42, Nothing)), IntPtrValue).Pointer)
+        Assert.Equal(Of Object)(New IntPtr(-3), target.Assign(ValueWrapperFactory.WrapValue(CShort(-3), Nothing)).Value)
         Assert.Equal(Of Object)(New IntPtr(-7), target.Assign(ValueWrapperFactory.WrapValue(-7L, Nothing)).Value)
         Assert.Equal(Of Object)(New IntPtr(-2), target.Assign(ValueWrapperFactory.WrapValue(-2.7, Nothing)).Value)
         Assert.Equal(Of Object)(New IntPtr(3000000000L), target.Assign(ValueWrapperFactory.WrapValue(3000000000UI, Nothing)).Value)
