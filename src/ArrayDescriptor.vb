@@ -2,7 +2,7 @@
 ''' Describes an array type; LowerBound and UpperBound start at -1 rather than 0.
 ''' </summary>
 Friend NotInheritable Class ArrayDescriptor
-    Inherits ValueFactory
+    Inherits TypeDescriptor
 
     Public Property ElementName As String
 
@@ -16,9 +16,9 @@ Friend NotInheritable Class ArrayDescriptor
 
     Public Property UpperBound As Integer = -1
 
-    Public Overrides ReadOnly Property CreateValue As DataValue2
+    Public Overrides ReadOnly Property Kind As DescriptorKind
         Get
-            Return DataValue2.Array
+            Return DescriptorKind.Array
         End Get
     End Property
 End Class

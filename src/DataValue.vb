@@ -52,13 +52,13 @@ Friend Enum ValueKind
 End Enum
 
 ''' <summary>
-''' Describes a type and reports the kind of value it creates.
+''' Describes a type and reports its kind.
 ''' </summary>
-Friend MustInherit Class ValueFactory
-    Public MustOverride ReadOnly Property CreateValue As DataValue2
+Friend MustInherit Class TypeDescriptor
+    Public MustOverride ReadOnly Property Kind As DescriptorKind
 End Class
 
-Friend Enum DataValue2
+Friend Enum DescriptorKind
     [Object]
     [Array]
     [String]

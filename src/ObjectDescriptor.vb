@@ -3,7 +3,7 @@
 ''' ValueHolder.
 ''' </summary>
 Friend NotInheritable Class ObjectDescriptor
-    Inherits ValueFactory
+    Inherits TypeDescriptor
 
     Public Property IsReference As Boolean
 
@@ -19,9 +19,9 @@ Friend NotInheritable Class ObjectDescriptor
 
     Public Property ElementType As ValueHolder
 
-    Public Overrides ReadOnly Property CreateValue As DataValue2
+    Public Overrides ReadOnly Property Kind As DescriptorKind
         Get
-            Return DataValue2.[Object]
+            Return DescriptorKind.[Object]
         End Get
     End Property
 End Class
