@@ -42,9 +42,9 @@ Friend NotInheritable Class IntPtrValue
                 ' Narrow integer sources are widened through Integer before the pointer cast.
                 Pointer = CType(CInt(DirectCast(other, ByteValue).Value), IntPtr)
             Case ValueKind.Int16
-                Pointer = CType(CInt(DirectCast(other, Int32Value).Value), IntPtr)
+                Pointer = CType(CInt(DirectCast(other, Int16Value).Value), IntPtr)
             Case ValueKind.Int32
-                Pointer = CType(DirectCast(other, Int16Value).Value, IntPtr)
+                Pointer = CType(DirectCast(other, Int32Value).Value, IntPtr)
             Case ValueKind.[SByte]
                 Pointer = CType(CInt(DirectCast(other, SByteValue).Value), IntPtr)
             Case ValueKind.UInt16
@@ -59,12 +59,12 @@ Friend NotInheritable Class IntPtrValue
                 ' CLng throws OverflowException for values above Long.MaxValue.
                 Pointer = CType(CLng(DirectCast(other, ULongValue).Number), IntPtr)
             Case ValueKind.[Object]
-                Pointer = CType(DirectCast(other, StringValue2).RawObject, IntPtr)
+                Pointer = CType(DirectCast(other, ObjectValue).RawObject, IntPtr)
             Case ValueKind.[Single]
                 ' Fix truncates toward zero first, so -2.7 becomes -2 before the cast.
                 Pointer = CType(CLng(Fix(DirectCast(other, SingleValue).Value)), IntPtr)
             Case ValueKind.[Enum]
-                Pointer = New IntPtr(Convert.ToInt64(DirectCast(other, DecimalValue).EnumValue))
+                Pointer = New IntPtr(Convert.ToInt64(DirectCast(other, EnumValue).EnumValue))
             Case ValueKind.[Double]
                 Pointer = CType(CLng(Fix(DirectCast(other, DoubleValue).Value)), IntPtr)
             Case ValueKind.Method

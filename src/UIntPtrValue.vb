@@ -38,7 +38,7 @@ Friend NotInheritable Class UIntPtrValue
             Case ValueKind.[Byte]
                 Pointer = CType(CUInt(DirectCast(other, ByteValue).Value), UIntPtr)
             Case ValueKind.Int32
-                Pointer = CType(CULng(DirectCast(other, Int16Value).Value), UIntPtr)
+                Pointer = CType(CULng(DirectCast(other, Int32Value).Value), UIntPtr)
             Case ValueKind.UInt16
                 Pointer = CType(CUInt(DirectCast(other, UShortValue).Number), UIntPtr)
             Case ValueKind.UInt32
@@ -51,13 +51,13 @@ Friend NotInheritable Class UIntPtrValue
                 ' In a 32-bit process, values above UInt32.MaxValue overflow in this cast.
                 Pointer = CType(DirectCast(other, ULongValue).Number, UIntPtr)
             Case ValueKind.[Object]
-                Pointer = CType(DirectCast(other, StringValue2).RawObject, UIntPtr)
+                Pointer = CType(DirectCast(other, ObjectValue).RawObject, UIntPtr)
             Case ValueKind.[Single]
                 ' Fix truncates toward zero first, so 5.9 becomes 5; a result below zero overflows
                 ' in CULng.
                 Pointer = CType(CULng(Fix(DirectCast(other, SingleValue).Value)), UIntPtr)
             Case ValueKind.[Enum]
-                Pointer = New UIntPtr(Convert.ToUInt64(DirectCast(other, DecimalValue).EnumValue))
+                Pointer = New UIntPtr(Convert.ToUInt64(DirectCast(other, EnumValue).EnumValue))
             Case ValueKind.[Double]
                 Pointer = CType(CULng(Fix(DirectCast(other, DoubleValue).Value)), UIntPtr)
             Case Else

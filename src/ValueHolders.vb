@@ -40,7 +40,7 @@ Friend NotInheritable Class SByteValue
     End Property
 End Class
 
-Friend NotInheritable Class Int16Value
+Friend NotInheritable Class Int32Value
     Inherits DataValue
 
     Public Shadows Property Value As Integer
@@ -59,7 +59,7 @@ Friend NotInheritable Class Int16Value
     End Property
 End Class
 
-Friend NotInheritable Class Int32Value
+Friend NotInheritable Class Int16Value
     Inherits DataValue
 
     Public Shadows Property Value As Short
@@ -192,7 +192,7 @@ Friend NotInheritable Class DoubleValue
     End Property
 End Class
 
-Friend NotInheritable Class StringValue2
+Friend NotInheritable Class ObjectValue
     Inherits DataValue
 
     Public Property RawObject As Object
@@ -221,7 +221,7 @@ Friend NotInheritable Class CharValue
     End Property
 End Class
 
-Friend NotInheritable Class ByteValue2
+Friend NotInheritable Class BooleanValue
     Inherits DataValue
 
     Public Overrides ReadOnly Property Kind As ValueKind
@@ -231,7 +231,7 @@ Friend NotInheritable Class ByteValue2
     End Property
 End Class
 
-Friend NotInheritable Class StringNode
+Friend NotInheritable Class StringValue
     Inherits DataValue
 
     Public Overrides ReadOnly Property Kind As ValueKind
@@ -251,7 +251,7 @@ Friend NotInheritable Class ArrayValue
     End Property
 End Class
 
-Friend NotInheritable Class DecimalValue
+Friend NotInheritable Class EnumValue
     Inherits DataValue
 
     Public Sub New(value As [Enum])

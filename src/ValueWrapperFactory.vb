@@ -10,30 +10,30 @@ Friend Module ValueWrapperFactory
 
     ''' <summary>
     ''' Picks the DataValue wrapper for t, inferring t from o when t is Nothing; if both are
-    ''' Nothing, an empty StringValue2 is returned.
+    ''' Nothing, an empty ObjectValue is returned.
     ''' </summary>
     Public Function WrapValue(o As Object, t As Type) As DataValue
         If t Is Nothing Then
             If o IsNot Nothing Then
                 t = o.GetType()
             Else
-                Return New StringValue2
+                Return New ObjectValue
             End If
         End If
         t = TypeHelpers.RevealType(t)
 
         Dim core As DataValue
-        ' Plain Object still gets StringValue2, but records o's runtime type when it is more
+        ' Plain Object still gets ObjectValue, but records o's runtime type when it is more
         ' specific.
         If t Is KnownTypes.ObjectType Then
-            core = New StringValue2
+            core = New ObjectValue
             If o IsNot Nothing AndAlso o.GetType IsNot KnownTypes.ObjectType Then
                 core.ConcreteType = o.GetType
             End If
         ElseIf IsDerivedType(Of Array)(t) Then
             core = New ArrayValue
         ElseIf IsDerivedType(Of String)(t) Then
-            core = New StringNode
+            core = New StringValue
         ElseIf IsDerivedType(Of IntPtr)(t) Then
             core = New IntPtrValue
         ElseIf IsDerivedType(Of UIntPtr)(t) Then
@@ -47,9 +47,9 @@ Friend Module ValueWrapperFactory
         ElseIf IsDerivedType(Of Long)(t) Then
             core = New LongValue
         ElseIf IsDerivedType(Of Integer)(t) Then
-            core = New Int16Value
-        ElseIf IsDerivedType(Of Short)(t) Then
             core = New Int32Value
+        ElseIf IsDerivedType(Of Short)(t) Then
+            core = New Int16Value
         ElseIf IsDerivedType(Of Byte)(t) Then
             core = New ByteValue
         ElseIf IsDerivedType(Of SByte)(t) Then
@@ -59,11 +59,11 @@ Friend Module ValueWrapperFactory
         ElseIf IsDerivedType(Of Single)(t) Then
             core = New SingleValue
         ElseIf IsDerivedType(Of Boolean)(t) Then
-            core = New ByteValue2
+            core = New BooleanValue
         ElseIf IsDerivedType(Of Char)(t) Then
             core = New CharValue
         ElseIf KnownTypes.IsAliasType(t) Then
-            Dim aliasCore As New StringValue2()
+            Dim aliasCore As New ObjectValue()
             aliasCore.ConcreteType = t
             core = aliasCore
         ElseIf IsDerivedType(Of [Enum])(t) Then
@@ -77,7 +77,7 @@ Friend Module ValueWrapperFactory
                 ' Other inputs, such as an underlying integer, are converted to a member of t.
                 value = DirectCast([Enum].ToObject(t, o), [Enum])
             End If
-            core = New DecimalValue(value)
+            core = New EnumValue(value)
             Return core
         ElseIf IsDerivedType(Of ValueType)(t) Then
             If o Is Nothing Then
@@ -100,7 +100,7 @@ Friend Module ValueWrapperFactory
             End If
             Return core
         Else
-            core = New StringValue2
+            core = New ObjectValue
         End If
         ' A Nothing input leaves the new wrapper at its default value.
         If o IsNot Nothing Then

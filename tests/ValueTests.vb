@@ -2,16 +2,16 @@ Public Class ValueTests
 
     <Fact>
     Public Sub WrapValueChoosesTheHolderByType()
-        Assert.IsType(Of Int16Value)(ValueWrapperFactory.WrapValue(5, Nothing))
-        Assert.IsType(Of Int32Value)(ValueWrapperFactory.WrapValue(CShort(5), Nothing))
-        Assert.IsType(Of StringNode)(ValueWrapperFactory.WrapValue("text", Nothing))
-        Assert.IsType(Of ByteValue2)(ValueWrapperFactory.WrapValue(True, Nothing))
+        Assert.IsType(Of Int32Value)(ValueWrapperFactory.WrapValue(5, Nothing))
+        Assert.IsType(Of Int16Value)(ValueWrapperFactory.WrapValue(CShort(5), Nothing))
+        Assert.IsType(Of StringValue)(ValueWrapperFactory.WrapValue("text", Nothing))
+        Assert.IsType(Of BooleanValue)(ValueWrapperFactory.WrapValue(True, Nothing))
         Assert.IsType(Of ArrayValue)(ValueWrapperFactory.WrapValue(New Integer() {1}, Nothing))
-        Assert.IsType(Of StringValue2)(ValueWrapperFactory.WrapValue(Nothing, Nothing))
-        Assert.Equal(DayOfWeek.Friday, DirectCast(ValueWrapperFactory.WrapValue(5, GetType(DayOfWeek)), DecimalValue).EnumValue)
+        Assert.IsType(Of ObjectValue)(ValueWrapperFactory.WrapValue(Nothing, Nothing))
+        Assert.Equal(DayOfWeek.Friday, DirectCast(ValueWrapperFactory.WrapValue(5, GetType(DayOfWeek)), EnumValue).EnumValue)
         Assert.Equal(Guid.Empty, ValueWrapperFactory.WrapValue(Nothing, GetType(Guid)).Value)
         Dim wrapped As DataValue = ValueWrapperFactory.WrapValue("text", GetType(Object))
-        Assert.IsType(Of StringValue2)(wrapped)
+        Assert.IsType(Of ObjectValue)(wrapped)
         Assert.Equal(GetType(String), wrapped.ConcreteType)
         Assert.Equal(7L, ValueWrapperFactory.WrapValue(7L, Nothing).Value)
     End Sub
