@@ -34,8 +34,7 @@ Friend NotInheritable Class IntPtrValue
     ''' </summary>
     Public Overrides Function Assign(other As DataValue) As DataValue
         ConcreteType = other.ConcreteType
-        Dim otherKind As ValueKind = other.Kind
-        Select Case otherKind
+        Select Case other.Kind
             Case ValueKind.IntPtr
                 Pointer = DirectCast(other, IntPtrValue).Pointer
             Case ValueKind.[Byte]
@@ -68,9 +67,8 @@ Friend NotInheritable Class IntPtrValue
             Case ValueKind.[Double]
                 Pointer = CType(CLng(Fix(DirectCast(other, DoubleValue).Value)), IntPtr)
             Case ValueKind.Method
-                Dim methodValue As MethodBaseValue = DirectCast(other, MethodBaseValue)
                 ' Stores the method's native entry address rather than any numeric conversion.
-                Pointer = methodValue.FunctionPointer()
+                Pointer = DirectCast(other, MethodBaseValue).FunctionPointer()
             Case Else
                 ' Any kind not listed above is rejected.
                 Throw New ArgumentOutOfRangeException()

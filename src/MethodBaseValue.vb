@@ -35,8 +35,7 @@ Friend NotInheritable Class MethodBaseValue
     ''' </summary>
     Public Overrides Function Assign(other As DataValue) As DataValue
         ConcreteType = other.ConcreteType
-        Dim otherKind As ValueKind = other.Kind
-        If otherKind = ValueKind.Method Then
+        If other.Kind = ValueKind.Method Then
             Method = DirectCast(other, MethodBaseValue).Method
         Else
             Throw New ArgumentOutOfRangeException()

@@ -63,9 +63,8 @@ Friend Module ValueWrapperFactory
         ElseIf IsDerivedType(Of Char)(t) Then
             core = New CharValue
         ElseIf KnownTypes.IsAliasType(t) Then
-            Dim aliasCore As New ObjectValue()
-            aliasCore.ConcreteType = t
-            core = aliasCore
+            core = New ObjectValue
+            core.ConcreteType = t
         ElseIf IsDerivedType(Of [Enum])(t) Then
             Dim value As [Enum]
             If o Is Nothing Then
