@@ -13,7 +13,7 @@ Friend NotInheritable Class FtpConnection
     ''' <summary>
     ''' Uploads the file to the server under its own name.
     ''' </summary>
-    Public Sub InvokeFactory(ByVal file As String)
+    Public Sub Upload(ByVal file As String)
         Dim request As Net.FtpWebRequest = DirectCast(Net.WebRequest.Create("ftp://" & Host & "/" & IO.Path.GetFileName(file)), Net.FtpWebRequest)
         request.Method = Net.WebRequestMethods.Ftp.UploadFile
         request.Credentials = New Net.NetworkCredential(User, Password)

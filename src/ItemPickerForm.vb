@@ -1,11 +1,11 @@
 Partial Public NotInheritable Class ItemPickerForm
     Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnCancel.Click
-        SystemHelper.DataPath = String.Empty
+        SystemHelper.SelectedField = String.Empty
         Close()
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles OkButton.Click
-        SystemHelper.DataPath = Convert.ToString(lbFields.SelectedItem)
+        SystemHelper.SelectedField = Convert.ToString(lbFields.SelectedItem)
         Close()
     End Sub
 End Class

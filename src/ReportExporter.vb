@@ -182,7 +182,7 @@ Partial Public NotInheritable Class ReportExporter : Implements IDisposable
         ' The directory and extension of Title are dropped before the suffix is added. The result
         ' is used as a GetFiles search pattern.
         Dim File As String = Path.GetFileNameWithoutExtension(Me.Title) & StringTable.Lookup(-558897574)
-        For Each ExistingFile As String In Directory.GetFiles(SystemHelper.LogText, File)
+        For Each ExistingFile As String In Directory.GetFiles(SystemHelper.LogFolder, File)
             Try
                 IO.File.Delete(ExistingFile)
             Catch ex As Exception

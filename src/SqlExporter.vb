@@ -101,13 +101,13 @@ Public NotInheritable Class SqlExporter : Implements IDisposable
 
                             ' The file is created only when the query returns rows. An empty
                             ' result leaves no file and FileOutputSQL unchanged.
-                            Me.FileOutputSQL = Path.Combine(SystemHelper.ErrorText, StringTable.Lookup(-558905849) & Utilities.CreateRandomId(16) & StringTable.Lookup(-558905837))
+                            Me.FileOutputSQL = Path.Combine(SystemHelper.DataFolder, StringTable.Lookup(-558905849) & Utilities.CreateRandomId(16) & StringTable.Lookup(-558905837))
 
                             ' Append is False, so a file already at this path is overwritten.
                             Using w As New StreamWriter(Me.FileOutputSQL, False)
 
                                 'Write the headers once
-                                w.WriteLine(Utilities.TransformLines(
+                                w.WriteLine(Utilities.ToCsvLine(
                                     {StringTable.Lookup(-558905756),
                                      StringTable.Lookup(-558905750),
                                      StringTable.Lookup(-558905791),
@@ -213,7 +213,7 @@ Public NotInheritable Class SqlExporter : Implements IDisposable
                                         ' SQLTransmition parameters, so the file carries exactly
                                         ' what was stored. The third column is the derived key
                                         ' rather than a source column.
-                                        w.WriteLine(Utilities.TransformLines(
+                                        w.WriteLine(Utilities.ToCsvLine(
                                             {reader(StringTable.Lookup(-558905756)).ToString,
                                              reader(StringTable.Lookup(-558906243)).ToString,
                                              sqlValue.ToString,

@@ -9,7 +9,7 @@ Friend Module SystemHelper
     ''' <summary>
     ''' The settings file; clsIniFile saves it under the name that its Save gives.
     ''' </summary>
-    Public ReadOnly Notifier As New clsIniFile(IO.Path.Combine(ErrorText, ProgramName & StringTable.Lookup(-558927639)))
+    Public ReadOnly SettingsFile As New clsIniFile(IO.Path.Combine(DataFolder, ProgramName & StringTable.Lookup(-558927639)))
 
     Public LatestVersion As Version = CurrentVersion
 
@@ -25,7 +25,7 @@ Friend Module SystemHelper
     ''' </summary>
     Public StateFlags As Integer = 0
 
-    Public DataPath As String = String.Empty
+    Public SelectedField As String = String.Empty
 
     Public TrayIcon As NotifyIcon
 
@@ -38,18 +38,18 @@ Friend Module SystemHelper
     ''' </summary>
     Public Property SettingsStore(ByVal key As String) As String
         Get
-            Return Notifier.GetValue(key)
+            Return SettingsFile.GetValue(key)
         End Get
         Set(value As String)
-            Notifier.SetValue(key, value)
-            Notifier.Save()
+            SettingsFile.SetValue(key, value)
+            SettingsFile.Save()
         End Set
     End Property
 
     ''' <summary>
     ''' The program's data folder under the user's application data folder.
     ''' </summary>
-    Public ReadOnly Property ErrorText As String
+    Public ReadOnly Property DataFolder As String
         Get
             Dim folder As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), ProgramName)
             IO.Directory.CreateDirectory(folder)
@@ -60,9 +60,9 @@ Friend Module SystemHelper
     ''' <summary>
     ''' The program's log folder, inside its data folder.
     ''' </summary>
-    Public ReadOnly Property LogText As String
+    Public ReadOnly Property LogFolder As String
         Get
-            Dim folder As String = IO.Path.Combine(ErrorText, "Logs")
+            Dim folder As String = IO.Path.Combine(DataFolder, "Logs")
             IO.Directory.CreateDirectory(folder)
             Return folder
         End Get
@@ -89,7 +89,7 @@ Friend Module SystemHelper
 
         Public Shared ReadOnly Property FilePath As String
             Get
-                Return IO.Path.Combine(LogText, ProgramName & ".log")
+                Return IO.Path.Combine(LogFolder, ProgramName & ".log")
             End Get
         End Property
 

@@ -28,7 +28,7 @@ Public Module Utilities
     ''' <summary>
     ''' One CSV line: each value quoted, its quotes doubled, commas between.
     ''' </summary>
-    Public Function TransformLines(ByVal values() As String) As String
+    Public Function ToCsvLine(ByVal values() As String) As String
         Return String.Join(",", values.Select(Function(v) """" & v.Replace("""", """""") & """"))
     End Function
 

@@ -18,7 +18,7 @@ Public NotInheritable Class clsCustomerUpdate
     Public Sub New(Index_Report_Source As String, Index_State As String)
         Me._selected_report_source = Index_Report_Source
         Me._selected_state = Index_State
-        _customer_file = Path.Combine(SystemHelper.ErrorText, StringTable.Lookup(-558917370))
+        _customer_file = Path.Combine(SystemHelper.DataFolder, StringTable.Lookup(-558917370))
 
         Try
             _customer_records = New Dictionary(Of Integer, clsCustomerRecord)()
@@ -232,13 +232,13 @@ Public NotInheritable Class clsCustomerUpdate
             Dim iCustomer_ID As Integer
             Dim iBit_Pos As Byte
             Dim bEmailsAdded As Boolean = False
-            Dim strEmailFile As String = String.Format(StringTable.Lookup(-558919198), SystemHelper.ErrorText, Me._selected_state, DateTime.Now)
+            Dim strEmailFile As String = String.Format(StringTable.Lookup(-558919198), SystemHelper.DataFolder, Me._selected_state, DateTime.Now)
             Dim iSequence_No As Integer
 
             Using SWEMail As New StreamWriter(strEmailFile, False)
                 iSequence_No = Integer.MaxValue
 
-                SWEMail.WriteLine(Utilities.TransformLines(New String() {StringTable.Lookup(-558906360), StringTable.Lookup(-558893721), StringTable.Lookup(-558919201), StringTable.Lookup(-558919378), StringTable.Lookup(-558919362), StringTable.Lookup(-558919409), StringTable.Lookup(-558919405), StringTable.Lookup(-558919322), StringTable.Lookup(-558919305), StringTable.Lookup(-558919357), StringTable.Lookup(-558905499), StringTable.Lookup(-558905483), StringTable.Lookup(-558905478), StringTable.Lookup(-558905528), StringTable.Lookup(-558905507), StringTable.Lookup(-558906207), StringTable.Lookup(-558906134), StringTable.Lookup(-558919329), StringTable.Lookup(-558928216)}))
+                SWEMail.WriteLine(Utilities.ToCsvLine(New String() {StringTable.Lookup(-558906360), StringTable.Lookup(-558893721), StringTable.Lookup(-558919201), StringTable.Lookup(-558919378), StringTable.Lookup(-558919362), StringTable.Lookup(-558919409), StringTable.Lookup(-558919405), StringTable.Lookup(-558919322), StringTable.Lookup(-558919305), StringTable.Lookup(-558919357), StringTable.Lookup(-558905499), StringTable.Lookup(-558905483), StringTable.Lookup(-558905478), StringTable.Lookup(-558905528), StringTable.Lookup(-558905507), StringTable.Lookup(-558906207), StringTable.Lookup(-558906134), StringTable.Lookup(-558919329), StringTable.Lookup(-558928216)}))
 
                 Do While (CBool(CallByName(DB_Record_Set, StringTable.Lookup(-558896781), CallType.Get)))
                     If (IsNumeric(CallByName(DB_Record_Set, StringTable.Lookup(-558928193), CallType.Get, strRecord_Data_Col(0)).ToString.Trim)) Then
@@ -291,7 +291,7 @@ Public NotInheritable Class clsCustomerUpdate
 
                             If (iBit <> 0) Then
                                 bEmailsAdded = True
-                                SWEMail.WriteLine(Utilities.TransformLines(New String() {Me._selected_state, CStr(iSequence_No), customerRec.FirstName, customerRec.LastName, customerRec.Address, customerRec.City, customerRec.State, customerRec.ZipCode, customerRec.EmailAddress, customerRec.FollowUpFlag, strCustomer_Data_Col(1), strCustomer_Data_Col(2), strCustomer_Data_Col(3), strCustomer_Data_Col(4), strCustomer_Data_Col(5), strCustomer_Data_Col(6), strCustomer_Data_Col(7), strCustomer_Data_Col(8), CStr(iBit)}))
+                                SWEMail.WriteLine(Utilities.ToCsvLine(New String() {Me._selected_state, CStr(iSequence_No), customerRec.FirstName, customerRec.LastName, customerRec.Address, customerRec.City, customerRec.State, customerRec.ZipCode, customerRec.EmailAddress, customerRec.FollowUpFlag, strCustomer_Data_Col(1), strCustomer_Data_Col(2), strCustomer_Data_Col(3), strCustomer_Data_Col(4), strCustomer_Data_Col(5), strCustomer_Data_Col(6), strCustomer_Data_Col(7), strCustomer_Data_Col(8), CStr(iBit)}))
 
                                 If ((iBit And 2) > 0) Then customerRec.FirstName = strCustomer_Data_Col(1)
                                 If ((iBit And 4) > 0) Then customerRec.LastName = strCustomer_Data_Col(2)
@@ -311,14 +311,14 @@ Public NotInheritable Class clsCustomerUpdate
                 Save_CustomerMatch_InFile_Format()
 
                 Using ftpTransfer As New FtpConnection()
-                    ftpTransfer.Host = SystemHelper.Notifier.GetValue(StringTable.Lookup(-558909815))
-                    ftpTransfer.User = SystemHelper.Notifier.GetValue(StringTable.Lookup(-558928235))
-                    ftpTransfer.Password = SystemHelper.Notifier.GetValue(StringTable.Lookup(-558928150))
-                    ftpTransfer.InvokeFactory(strEmailFile)
+                    ftpTransfer.Host = SystemHelper.SettingsFile.GetValue(StringTable.Lookup(-558909815))
+                    ftpTransfer.User = SystemHelper.SettingsFile.GetValue(StringTable.Lookup(-558928235))
+                    ftpTransfer.Password = SystemHelper.SettingsFile.GetValue(StringTable.Lookup(-558928150))
+                    ftpTransfer.Upload(strEmailFile)
                 End Using
             End If
 
-            Dim strFilenames() As String = Directory.GetFiles(SystemHelper.ErrorText, StringTable.Lookup(-558928181))
+            Dim strFilenames() As String = Directory.GetFiles(SystemHelper.DataFolder, StringTable.Lookup(-558928181))
             Dim iFile As Integer = 0
 
             Do While (iFile < strFilenames.Length)

@@ -256,7 +256,7 @@ Partial Public NotInheritable Class CacheCleaner
     Private Sub DeleteLogFiles(ByVal deleteAll As Boolean)
         ' Only the top level of the log folder is scanned, and GetFiles throws if the folder does
         ' not exist.
-        For Each archivo As String In Directory.GetFiles(SystemHelper.LogText)
+        For Each archivo As String In Directory.GetFiles(SystemHelper.LogFolder)
             ' With deleteAll every file goes; otherwise files whose name matches the pattern,
             ' ignoring case, are kept.
             If deleteAll OrElse Not Regex.IsMatch(Path.GetFileName(archivo), StringTable.Lookup(-558917494), RegexOptions.IgnoreCase) Then

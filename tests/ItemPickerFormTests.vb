@@ -7,18 +7,18 @@ Public Class ItemPickerFormTests
             picker.Show()
             picker.lbFields.SelectedIndex = 1
             picker.OkButton.PerformClick()
-            Assert.Equal("Email", SystemHelper.DataPath)
+            Assert.Equal("Email", SystemHelper.SelectedField)
         End Using
         Using picker As New ItemPickerForm
             picker.Show()
             picker.btnCancel.PerformClick()
-            Assert.Equal(String.Empty, SystemHelper.DataPath)
+            Assert.Equal(String.Empty, SystemHelper.SelectedField)
         End Using
-        SystemHelper.DataPath = "kept"
+        SystemHelper.SelectedField = "kept"
         Using picker As New ItemPickerForm
             picker.Show()
             picker.OkButton.PerformClick()
-            Assert.Equal(String.Empty, SystemHelper.DataPath)
+            Assert.Equal(String.Empty, SystemHelper.SelectedField)
             Assert.True(picker.IsDisposed)
         End Using
     End Sub

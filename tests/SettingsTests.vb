@@ -9,7 +9,7 @@ Public Class SettingsTests
     Public Sub SettingsStoreKeepsAValueAndSavesIt()
         SystemHelper.SettingsStore("ExtractFolder") = "  /data/out  "
         Assert.Equal("/data/out", SystemHelper.SettingsStore("extractfolder"))
-        Dim reloaded As New clsIniFile(SavedPath(SystemHelper.Notifier.GetFilePath()) & StringTable.Lookup(-558927639))
+        Dim reloaded As New clsIniFile(SavedPath(SystemHelper.SettingsFile.GetFilePath()) & StringTable.Lookup(-558927639))
         Assert.Equal("/data/out", reloaded.GetValue("ExtractFolder"))
         Assert.Equal(String.Empty, SystemHelper.SettingsStore("NeverSet"))
     End Sub
