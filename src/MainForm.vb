@@ -14,10 +14,10 @@ Partial Public NotInheritable Class MainForm
             Using l As New ReportSettings
 
                 l.SetIntegratedSecurity(IsWindowsAuthChecked())
-                l.SetDatabase(GetInput39().Text.Trim())
+                l.SetDatabase(GetDatabaseInput().Text.Trim())
                 l.SetServerList(GetServerInput().Text.Trim())
                 l.SetUserId(GetUserInput().Text.Trim())
-                l.SetPassword(GetInput34().Text.Trim())
+                l.SetPassword(GetPasswordInput().Text.Trim())
 
                 Dim s As String = l.TestConnections()
                 If s <> String.Empty Then
@@ -48,7 +48,7 @@ Partial Public NotInheritable Class MainForm
 
             If c.ShowDialog() = DialogResult.OK Then
 
-                GetInput46().Text = c.SelectedPath
+                GetOutputPathInput().Text = c.SelectedPath
 
                 Select Case SystemHelper.SettingsStore(StringTable.Lookup(-558894187))
                     Case StringTable.Lookup(-559018045)
@@ -84,13 +84,13 @@ Partial Public NotInheritable Class MainForm
 
 
                     Case StringTable.Lookup(-559018134)
-                        If Not File.Exists(Path.Combine(GetInput46().Text, StringTable.Lookup(-558980961))) Then
+                        If Not File.Exists(Path.Combine(GetOutputPathInput().Text, StringTable.Lookup(-558980961))) Then
                             MsgBox(StringTable.Lookup(-559013941), MsgBoxStyle.Exclamation, StringTable.Lookup(-559021570))
                         End If
 
                 End Select
 
-                SystemHelper.SettingsStore(StringTable.Lookup(-558910753)) = GetInput46().Text
+                SystemHelper.SettingsStore(StringTable.Lookup(-558910753)) = GetOutputPathInput().Text
 
             End If
         End Using
@@ -131,7 +131,7 @@ Partial Public NotInheritable Class MainForm
         Try
             Using c As New OpenFileDialog
                 With c
-                    If GetInput51().Text.Trim() <> String.Empty Then .InitialDirectory = Path.GetDirectoryName(GetInput51().Text.Trim())
+                    If GetFirstPathInput().Text.Trim() <> String.Empty Then .InitialDirectory = Path.GetDirectoryName(GetFirstPathInput().Text.Trim())
                     .Title = StringTable.Lookup(-559019617)
                     .ValidateNames = True
                     Select Case SystemHelper.SettingsStore(StringTable.Lookup(-558894187))
@@ -142,7 +142,7 @@ Partial Public NotInheritable Class MainForm
                     End Select
                     .FilterIndex = 0
                     If .ShowDialog = DialogResult.OK Then
-                        GetInput51().Text = .FileName.Trim()
+                        GetFirstPathInput().Text = .FileName.Trim()
                     End If
                 End With
             End Using
@@ -152,15 +152,15 @@ Partial Public NotInheritable Class MainForm
     End Sub
 
     Private Sub OnFirstPathChanged(sender As Object, e As EventArgs) Handles Input51.TextChanged
-        SystemHelper.SettingsStore(StringTable.Lookup(-558910593)) = GetInput51().Text.Trim()
+        SystemHelper.SettingsStore(StringTable.Lookup(-558910593)) = GetFirstPathInput().Text.Trim()
     End Sub
 
     Private Sub OnSecondPathChanged(sender As Object, e As EventArgs) Handles Input56.TextChanged
-        SystemHelper.SettingsStore(StringTable.Lookup(-558910626)) = GetInput56().Text.Trim()
+        SystemHelper.SettingsStore(StringTable.Lookup(-558910626)) = GetSecondPathInput().Text.Trim()
     End Sub
 
     Private Sub OnThirdPathChanged(sender As Object, e As EventArgs) Handles Input55.TextChanged
-        SystemHelper.SettingsStore(StringTable.Lookup(-558911303)) = GetInput55().Text.Trim()
+        SystemHelper.SettingsStore(StringTable.Lookup(-558911303)) = GetThirdPathInput().Text.Trim()
     End Sub
 
     Private Sub OnFlagCheckedChanged(sender As Object, e As EventArgs) Handles CheckBox1.CheckedChanged
@@ -168,7 +168,7 @@ Partial Public NotInheritable Class MainForm
     End Sub
 
     Private Sub OnFourthPathChanged(sender As Object, e As EventArgs) Handles Input64.TextChanged
-        SystemHelper.SettingsStore(StringTable.Lookup(-558911260)) = GetInput64().Text.Trim()
+        SystemHelper.SettingsStore(StringTable.Lookup(-558911260)) = GetFourthPathInput().Text.Trim()
     End Sub
 
     Private Sub WatchExpiryLoop()
@@ -266,14 +266,14 @@ Partial Public NotInheritable Class MainForm
             End With
 
             Try
-                GetPicture61().Image = statusImage
-                GetCaption59().Text = statusText
+                GetStatusPicture().Image = statusImage
+                GetStatusCaption().Text = statusText
 
-                GetPicture60().Image = updateImage
-                GetCaption62().Text = updateText
+                GetUpdatePicture().Image = updateImage
+                GetUpdateCaption().Text = updateText
 
                 If _fileChanged = True Then
-                    LoadSettingsFile(CStr(GetInput16().Tag))
+                    LoadSettingsFile(CStr(GetFileTextInput().Tag))
                 End If
 
             Catch ex As Exception
@@ -308,14 +308,14 @@ Partial Public NotInheritable Class MainForm
     End Sub
 
     Private Sub OnOutputPathChanged(sender As Object, e As EventArgs) Handles Input46.TextChanged
-        SystemHelper.SettingsStore(StringTable.Lookup(-558910753)) = GetInput46().Text.Trim()
+        SystemHelper.SettingsStore(StringTable.Lookup(-558910753)) = GetOutputPathInput().Text.Trim()
     End Sub
 
     Private Sub OnBrowseSingleFileClick(sender As Object, e As EventArgs) Handles ActionButton67.Click
         Try
             Using c As New OpenFileDialog
                 With c
-                    If GetInput68().Text.Trim() <> String.Empty Then .InitialDirectory = Path.GetDirectoryName(GetInput68().Text.Trim())
+                    If GetGuardedPathInput().Text.Trim() <> String.Empty Then .InitialDirectory = Path.GetDirectoryName(GetGuardedPathInput().Text.Trim())
                     .Title = StringTable.Lookup(-559019617)
                     .ValidateNames = True
                     Select Case SystemHelper.SettingsStore(StringTable.Lookup(-558894187))
@@ -324,7 +324,7 @@ Partial Public NotInheritable Class MainForm
                     End Select
                     .FilterIndex = 0
                     If .ShowDialog = DialogResult.OK Then
-                        GetInput68().Text = .FileName.Trim()
+                        GetGuardedPathInput().Text = .FileName.Trim()
                     End If
                 End With
             End Using
@@ -344,7 +344,7 @@ Partial Public NotInheritable Class MainForm
 
     Private Sub OnGuardedPathChanged(sender As Object, e As EventArgs) Handles Input68.TextChanged
         If SystemHelper.GetBitFlag(0) = 0 Then
-            SystemHelper.SettingsStore(StringTable.Lookup(-558911104)) = GetInput68().Text.Trim()
+            SystemHelper.SettingsStore(StringTable.Lookup(-558911104)) = GetGuardedPathInput().Text.Trim()
         End If
     End Sub
 
@@ -410,12 +410,12 @@ Partial Public NotInheritable Class MainForm
     ''' Shows the stored settings again, starts the two loops and shows the program's log.
     ''' </summary>
     Private Sub OnFormLoad(sender As Object, e As EventArgs) Handles Me.Load
-        GetInput51().Text = SystemHelper.SettingsStore(StringTable.Lookup(-558910593))
-        GetInput56().Text = SystemHelper.SettingsStore(StringTable.Lookup(-558910626))
-        GetInput55().Text = SystemHelper.SettingsStore(StringTable.Lookup(-558911303))
-        GetInput64().Text = SystemHelper.SettingsStore(StringTable.Lookup(-558911260))
-        GetInput46().Text = SystemHelper.SettingsStore(StringTable.Lookup(-558910753))
-        GetInput68().Text = SystemHelper.SettingsStore(StringTable.Lookup(-558911104))
+        GetFirstPathInput().Text = SystemHelper.SettingsStore(StringTable.Lookup(-558910593))
+        GetSecondPathInput().Text = SystemHelper.SettingsStore(StringTable.Lookup(-558910626))
+        GetThirdPathInput().Text = SystemHelper.SettingsStore(StringTable.Lookup(-558911303))
+        GetFourthPathInput().Text = SystemHelper.SettingsStore(StringTable.Lookup(-558911260))
+        GetOutputPathInput().Text = SystemHelper.SettingsStore(StringTable.Lookup(-558910753))
+        GetGuardedPathInput().Text = SystemHelper.SettingsStore(StringTable.Lookup(-558911104))
         GetValueInput().Text = SystemHelper.SettingsStore(StringTable.Lookup(-558911008))
         GetFlagCheck().Checked = SystemHelper.SettingsStore(StringTable.Lookup(-558911238)) = StringTable.Lookup(-558894311)
         GetGuardedFlagCheck().Checked = SystemHelper.SettingsStore(StringTable.Lookup(-558911065)) = StringTable.Lookup(-558894311)
@@ -455,10 +455,10 @@ Partial Public NotInheritable Class MainForm
     Private Function TestSqlConnection() As String
         Using l As New ReportSettings
             l.SetIntegratedSecurity(IsWindowsAuthChecked())
-            l.SetDatabase(GetInput39().Text.Trim())
+            l.SetDatabase(GetDatabaseInput().Text.Trim())
             l.SetServerList(GetServerInput().Text.Trim())
             l.SetUserId(GetUserInput().Text.Trim())
-            l.SetPassword(GetInput34().Text.Trim())
+            l.SetPassword(GetPasswordInput().Text.Trim())
             Return l.TestConnections()
         End Using
     End Function
@@ -470,7 +470,7 @@ Partial Public NotInheritable Class MainForm
     Private Function TestFirebirdConnection() As String
         Dim builder As New FirebirdSql.Data.FirebirdClient.FbConnectionStringBuilder()
         builder.DataSource = "localhost"
-        builder.Database = GetInput68().Text.Trim()
+        builder.Database = GetGuardedPathInput().Text.Trim()
         builder.UserID = "SYSDBA"
         builder.Password = GetValueInput().Text.Trim()
         Try
@@ -488,8 +488,8 @@ Partial Public NotInheritable Class MainForm
     ''' </summary>
     Private Sub LoadSettingsFile(ByVal filePath As String)
         _fileChanged = False
-        GetInput16().Tag = filePath
-        GetInput16().Text = If(File.Exists(filePath), File.ReadAllText(filePath), String.Empty)
+        GetFileTextInput().Tag = filePath
+        GetFileTextInput().Text = If(File.Exists(filePath), File.ReadAllText(filePath), String.Empty)
         If GetWatcher() Is Nothing Then
             SetWatcher(New FileSystemWatcher(Path.GetDirectoryName(filePath), Path.GetFileName(filePath)))
             AddHandler GetWatcher().Changed, Sub() _fileChanged = True
@@ -497,7 +497,7 @@ Partial Public NotInheritable Class MainForm
         End If
     End Sub
 
-    Private Function GetInput39() As TextBox
+    Private Function GetDatabaseInput() As TextBox
         Return Input39
     End Function
 
@@ -509,11 +509,11 @@ Partial Public NotInheritable Class MainForm
         Return Input35
     End Function
 
-    Private Function GetInput34() As TextBox
+    Private Function GetPasswordInput() As TextBox
         Return Input34
     End Function
 
-    Private Function GetInput46() As TextBox
+    Private Function GetOutputPathInput() As TextBox
         Return Input46
     End Function
 
@@ -521,27 +521,27 @@ Partial Public NotInheritable Class MainForm
         Return Input11
     End Function
 
-    Private Function GetInput51() As TextBox
+    Private Function GetFirstPathInput() As TextBox
         Return Input51
     End Function
 
-    Private Function GetInput56() As TextBox
+    Private Function GetSecondPathInput() As TextBox
         Return Input56
     End Function
 
-    Private Function GetInput55() As TextBox
+    Private Function GetThirdPathInput() As TextBox
         Return Input55
     End Function
 
-    Private Function GetInput64() As TextBox
+    Private Function GetFourthPathInput() As TextBox
         Return Input64
     End Function
 
-    Private Function GetInput68() As TextBox
+    Private Function GetGuardedPathInput() As TextBox
         Return Input68
     End Function
 
-    Private Function GetInput16() As TextBox
+    Private Function GetFileTextInput() As TextBox
         Return Input16
     End Function
 
@@ -569,19 +569,19 @@ Partial Public NotInheritable Class MainForm
         Return Button3
     End Function
 
-    Private Function GetPicture61() As PictureBox
+    Private Function GetStatusPicture() As PictureBox
         Return Picture61
     End Function
 
-    Private Function GetPicture60() As PictureBox
+    Private Function GetUpdatePicture() As PictureBox
         Return Picture60
     End Function
 
-    Private Function GetCaption59() As Label
+    Private Function GetStatusCaption() As Label
         Return Caption59
     End Function
 
-    Private Function GetCaption62() As Label
+    Private Function GetUpdateCaption() As Label
         Return Caption62
     End Function
 
