@@ -23,16 +23,16 @@ Partial Class ItemPickerForm
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         Me.pnlNavigation = New System.Windows.Forms.Panel()
-        Me.OkButton = New System.Windows.Forms.Button()
+        Me.btnOK = New System.Windows.Forms.Button()
         Me.btnCancel = New System.Windows.Forms.Button()
         Me.lbFields = New System.Windows.Forms.ListBox()
-        Me.TitleLabel = New System.Windows.Forms.Label()
+        Me.lblTitle = New System.Windows.Forms.Label()
         Me.pnlNavigation.SuspendLayout()
         Me.SuspendLayout()
         '
         'pnlNavigation
         '
-        Me.pnlNavigation.Controls.Add(Me.OkButton)
+        Me.pnlNavigation.Controls.Add(Me.btnOK)
         Me.pnlNavigation.Controls.Add(Me.btnCancel)
         Me.pnlNavigation.Dock = System.Windows.Forms.DockStyle.Bottom
         Me.pnlNavigation.Location = New System.Drawing.Point(0, 317)
@@ -40,14 +40,14 @@ Partial Class ItemPickerForm
         Me.pnlNavigation.Size = New System.Drawing.Size(482, 53)
         Me.pnlNavigation.TabIndex = 0
         '
-        'OkButton
+        'btnOK
         '
-        Me.OkButton.Location = New System.Drawing.Point(292, 7)
-        Me.OkButton.Name = "btnOK"
-        Me.OkButton.Size = New System.Drawing.Size(97, 39)
-        Me.OkButton.TabIndex = 1
-        Me.OkButton.Text = "&Use Field"
-        Me.OkButton.UseVisualStyleBackColor = True
+        Me.btnOK.Location = New System.Drawing.Point(292, 7)
+        Me.btnOK.Name = "btnOK"
+        Me.btnOK.Size = New System.Drawing.Size(97, 39)
+        Me.btnOK.TabIndex = 1
+        Me.btnOK.Text = "&Use Field"
+        Me.btnOK.UseVisualStyleBackColor = True
         '
         'btnCancel
         '
@@ -67,15 +67,15 @@ Partial Class ItemPickerForm
         Me.lbFields.Size = New System.Drawing.Size(445, 238)
         Me.lbFields.TabIndex = 1
         '
-        'TitleLabel
+        'lblTitle
         '
-        Me.TitleLabel.Dock = System.Windows.Forms.DockStyle.Top
-        Me.TitleLabel.Location = New System.Drawing.Point(0, 0)
-        Me.TitleLabel.Name = "lblTitle"
-        Me.TitleLabel.Size = New System.Drawing.Size(482, 58)
-        Me.TitleLabel.TabIndex = 2
-        Me.TitleLabel.Text = "Select a field from the list below:"
-        Me.TitleLabel.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblTitle.Dock = System.Windows.Forms.DockStyle.Top
+        Me.lblTitle.Location = New System.Drawing.Point(0, 0)
+        Me.lblTitle.Name = "lblTitle"
+        Me.lblTitle.Size = New System.Drawing.Size(482, 58)
+        Me.lblTitle.TabIndex = 2
+        Me.lblTitle.Text = "Select a field from the list below:"
+        Me.lblTitle.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'ItemPickerForm
         '
@@ -83,7 +83,7 @@ Partial Class ItemPickerForm
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(482, 370)
         Me.ControlBox = False
-        Me.Controls.Add(Me.TitleLabel)
+        Me.Controls.Add(Me.lblTitle)
         Me.Controls.Add(Me.lbFields)
         Me.Controls.Add(Me.pnlNavigation)
         Me.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -101,7 +101,7 @@ Partial Class ItemPickerForm
 
     Friend WithEvents pnlNavigation As Panel
     Friend WithEvents lbFields As ListBox
-    Friend WithEvents OkButton As Button
+    Friend WithEvents btnOK As Button
     Friend WithEvents btnCancel As Button
-    Friend WithEvents TitleLabel As Label
+    Friend WithEvents lblTitle As Label
 End Class

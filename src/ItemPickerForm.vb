@@ -4,7 +4,7 @@ Partial Public NotInheritable Class ItemPickerForm
         Close()
     End Sub
 
-    Private Sub btnOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles OkButton.Click
+    Private Sub btnOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnOK.Click
         SystemHelper.SelectedField = Convert.ToString(lbFields.SelectedItem)
         Close()
     End Sub

@@ -6,7 +6,7 @@ Public Class ItemPickerFormTests
             picker.lbFields.Items.AddRange({"CustomerId", "Email"})
             picker.Show()
             picker.lbFields.SelectedIndex = 1
-            picker.OkButton.PerformClick()
+            picker.btnOK.PerformClick()
             Assert.Equal("Email", SystemHelper.SelectedField)
         End Using
         Using picker As New ItemPickerForm
@@ -17,7 +17,7 @@ Public Class ItemPickerFormTests
         SystemHelper.SelectedField = "kept"
         Using picker As New ItemPickerForm
             picker.Show()
-            picker.OkButton.PerformClick()
+            picker.btnOK.PerformClick()
             Assert.Equal(String.Empty, SystemHelper.SelectedField)
             Assert.True(picker.IsDisposed)
         End Using
