@@ -24,7 +24,7 @@ Public NotInheritable Class clsIniFile : Implements IDisposable
 
     End Class
 
-    Private MoreKeys As Dictionary(Of String, String)
+    Private iEntries As Dictionary(Of String, String)
 
     Private iFile As String
 
@@ -34,7 +34,7 @@ Public NotInheritable Class clsIniFile : Implements IDisposable
 
 
     Sub New(Optional ByVal iPath As String = "")
-        MoreKeys = Nothing
+        iEntries = Nothing
         iFile = String.Empty
         ReDim iParts(3)
         iUpdated = False
@@ -56,11 +56,11 @@ Public NotInheritable Class clsIniFile : Implements IDisposable
         If (disposing) Then
             If (iUpdated) Then Call Save()
 
-            If (MoreKeys IsNot Nothing) Then
-                MoreKeys.Clear()
+            If (iEntries IsNot Nothing) Then
+                iEntries.Clear()
             End If
 
-            MoreKeys = Nothing
+            iEntries = Nothing
         End If
     End Sub
 
@@ -78,14 +78,14 @@ Public NotInheritable Class clsIniFile : Implements IDisposable
     End Sub
 
     Public Function GetCount() As UInt16
-        Return MoreKeys.Count
+        Return iEntries.Count
     End Function
 
     Public Function GetAllEntries() As Dictionary(Of String, String)
         Dim newDict As New Dictionary(Of String, String)
 
-        If (MoreKeys IsNot Nothing) Then
-            For Each aPair As KeyValuePair(Of String, String) In MoreKeys
+        If (iEntries IsNot Nothing) Then
+            For Each aPair As KeyValuePair(Of String, String) In iEntries
                 newDict.Add(aPair.Key, aPair.Value)
             Next
         End If
@@ -96,8 +96,8 @@ Public NotInheritable Class clsIniFile : Implements IDisposable
     Public Function ToText() As String
         Dim ListStr As String = String.Empty
 
-        If (MoreKeys IsNot Nothing) Then
-            For Each aPair As KeyValuePair(Of String, String) In MoreKeys
+        If (iEntries IsNot Nothing) Then
+            For Each aPair As KeyValuePair(Of String, String) In iEntries
                 ListStr &= String.Format(StringTable.Lookup(-558927739), aPair.Key, aPair.Value, StringTable.Lookup(-558897617))
             Next
         End If
@@ -107,18 +107,18 @@ Public NotInheritable Class clsIniFile : Implements IDisposable
 
 
     Public Sub Load()
-        If (MoreKeys IsNot Nothing) Then
-            MoreKeys.Clear()
+        If (iEntries IsNot Nothing) Then
+            iEntries.Clear()
         End If
 
-        MoreKeys = New Dictionary(Of String, String)
+        iEntries = New Dictionary(Of String, String)
 
         Try
             If (iFile <> String.Empty) Then
                 If (IO.File.Exists(iFile)) Then
                     Dim binaryFormatter As New BinaryFormatter()
                     Dim fileReader() As Byte = My.Computer.FileSystem.ReadAllBytes(iFile)
-                    MoreKeys = DirectCast(binaryFormatter.Deserialize(New MemoryStream(fileReader)), Dictionary(Of String, String))
+                    iEntries = DirectCast(binaryFormatter.Deserialize(New MemoryStream(fileReader)), Dictionary(Of String, String))
                 End If
             End If
 
@@ -133,8 +133,8 @@ Public NotInheritable Class clsIniFile : Implements IDisposable
 
         If (iKey <> String.Empty) Then
             Try
-                If (MoreKeys.ContainsKey(iKey.ToUpper)) Then
-                    iValue = MoreKeys(Key:=iKey.ToUpper)
+                If (iEntries.ContainsKey(iKey.ToUpper)) Then
+                    iValue = iEntries(Key:=iKey.ToUpper)
                 Else
                     iValue = String.Empty
                 End If
@@ -150,11 +150,11 @@ Public NotInheritable Class clsIniFile : Implements IDisposable
     Public Sub SetValue(ByVal iKey As String, ByVal iValue As String)
         If (iKey <> String.Empty) Then
             Try
-                If (MoreKeys.ContainsKey(iKey.ToUpper)) Then
-                    MoreKeys(Key:=iKey.ToUpper) = iValue.Trim
+                If (iEntries.ContainsKey(iKey.ToUpper)) Then
+                    iEntries(Key:=iKey.ToUpper) = iValue.Trim
 
                 Else
-                    MoreKeys.Add(iKey.ToUpper, iValue.Trim)
+                    iEntries.Add(iKey.ToUpper, iValue.Trim)
                 End If
 
             Catch eH As Exception
@@ -175,10 +175,10 @@ Public NotInheritable Class clsIniFile : Implements IDisposable
                     IO.File.Delete(temp1)
                 End If
 
-                If (MoreKeys.Count > 0) Then
+                If (iEntries.Count > 0) Then
                     Dim binaryFormatter As New BinaryFormatter()
                     Using memoryStream As New MemoryStream()
-                        binaryFormatter.Serialize(memoryStream, MoreKeys)
+                        binaryFormatter.Serialize(memoryStream, iEntries)
                         Using fWriter As New BinaryWriter(File.Open(temp1, FileMode.Create, FileAccess.ReadWrite, FileShare.None))
                             fWriter.Write(memoryStream.GetBuffer())
                         End Using
