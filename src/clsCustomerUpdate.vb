@@ -44,13 +44,13 @@ Public NotInheritable Class clsCustomerUpdate
                 Extract_Customer_Update_Data_SQL(strConnection)
 
             Case 2
-                Extract_Customer_Update_Data_OBDC(strConnection)
+                Extract_Customer_Update_Data_ODBC(strConnection)
 
         End Select
 
     End Sub
 
-    Private Sub Extract_Customer_Update_Data_OBDC(strConnection As String)
+    Private Sub Extract_Customer_Update_Data_ODBC(strConnection As String)
         Dim strRecord_Data_Col() As String
         Dim strErr As String = String.Empty
         Dim conTemp As OdbcConnection
