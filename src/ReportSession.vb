@@ -40,8 +40,8 @@ Partial Public NotInheritable Class ReportSession
         LogFileName = SystemHelper.SettingsStore(StringTable.Lookup(-558895085))
         ' True only when the stored text equals the looked-up value exactly.
         IsActive = SystemHelper.SettingsStore(StringTable.Lookup(-558894279)) = StringTable.Lookup(-558894311)
-        ServiceUrl = SystemHelper.CurrentVersion.ToString()
-        AuthToken = SystemHelper.SettingsStore(StringTable.Lookup(-558894103))
+        ProductVersion = SystemHelper.CurrentVersion.ToString()
+        CustomerNumber = SystemHelper.SettingsStore(StringTable.Lookup(-558894103))
         Port = 500US
         Mode = StringTable.Lookup(-558914972)
         _logEntries = New List(Of String)
@@ -149,9 +149,9 @@ Partial Public NotInheritable Class ReportSession
 
     Public Property IsEnabled As Boolean
 
-    Public Property ServiceUrl As String
+    Public Property ProductVersion As String
 
-    Public Property AuthToken As String
+    Public Property CustomerNumber As String
 
     Public Property IsLocked As Boolean
 
@@ -309,15 +309,15 @@ Partial Public NotInheritable Class DatabaseWriter
     Private _table As DataTable
     Private _batchCount As Integer
     Private _writer As StreamWriter
-    Private _databasePath As String
-    Private _authToken As String
+    Private _reportSource As String
+    Private _customerNumber As String
     Private _status As Byte
 
     ''' <summary>Inicializa una nueva instancia de la clase</summary>
     Public Sub New()
         _status = 0
-        _databasePath = SystemHelper.SettingsStore(StringTable.Lookup(-558894187))
-        _authToken = SystemHelper.SettingsStore(StringTable.Lookup(-558894103))
+        _reportSource = SystemHelper.SettingsStore(StringTable.Lookup(-558894187))
+        _customerNumber = SystemHelper.SettingsStore(StringTable.Lookup(-558894103))
         _rowCount = 0
         _connection = Nothing
         _insertCommand = Nothing

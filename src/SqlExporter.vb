@@ -12,7 +12,7 @@ Public NotInheritable Class SqlExporter : Implements IDisposable
     ''' </summary>
     Public Sub New()
 
-        Me.ConfiguredFileName = SystemHelper.SettingsStore(StringTable.Lookup(-558894187))
+        Me.ReportSource = SystemHelper.SettingsStore(StringTable.Lookup(-558894187))
         Me.CustomerNumber = SystemHelper.SettingsStore(StringTable.Lookup(-558894103))
 
     End Sub
@@ -29,7 +29,7 @@ Public NotInheritable Class SqlExporter : Implements IDisposable
 
     Private SQLTransmition As SQLiteCommand
 
-    Private ConfiguredFileName As String
+    Private ReportSource As String
 
     Private CustomerNumber As String
 
