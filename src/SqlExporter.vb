@@ -82,8 +82,8 @@ Public NotInheritable Class SqlExporter : Implements IDisposable
 
         Dim RecordCount As Integer = 0
 
-        Dim sqlValue As Guid
-        Dim ByteValue As Byte()
+        Dim saleKey As Guid
+        Dim saleKeyBytes As Byte()
         Dim value As String()
         Dim salesType As Byte
 
@@ -146,13 +146,13 @@ Public NotInheritable Class SqlExporter : Implements IDisposable
                                     ' The key is derived from two source columns. The duplicate
                                     ' check below only holds if the same sale gives the same key
                                     ' on every run.
-                                    sqlValue = Utilities.HashToGuid(String.Format(StringTable.Lookup(-558906257),
+                                    saleKey = Utilities.HashToGuid(String.Format(StringTable.Lookup(-558906257),
                                                                                   reader(StringTable.Lookup(-558905756)),
                                                                                   reader(StringTable.Lookup(-558906243))))
 
-                                    ByteValue = sqlValue.ToByteArray
+                                    saleKeyBytes = saleKey.ToByteArray
 
-                                    Me.SQLInsert.Parameters(StringTable.Lookup(-558904788)).Value = ByteValue
+                                    Me.SQLInsert.Parameters(StringTable.Lookup(-558904788)).Value = saleKeyBytes
 
                                     'Check if the record has not been created already
                                     If Me.SQLInsert.ExecuteScalar() < 1 Then
@@ -180,7 +180,7 @@ Public NotInheritable Class SqlExporter : Implements IDisposable
 
                                         ' These are the same bytes as the key just checked, so the
                                         ' stored row matches the key the check looks for.
-                                        Me.SQLTransmition.Parameters(StringTable.Lookup(-558904788)).Value = ByteValue
+                                        Me.SQLTransmition.Parameters(StringTable.Lookup(-558904788)).Value = saleKeyBytes
                                         Me.SQLTransmition.Parameters(StringTable.Lookup(-558905210)).Value = reader(StringTable.Lookup(-558905977))
                                         Me.SQLTransmition.Parameters(StringTable.Lookup(-558905189)).Value = reader(StringTable.Lookup(-558905962)).ToString
                                         Me.SQLTransmition.Parameters(StringTable.Lookup(-558905109)).Value = reader(StringTable.Lookup(-558905882)).ToString
@@ -216,7 +216,7 @@ Public NotInheritable Class SqlExporter : Implements IDisposable
                                         w.WriteLine(Utilities.ToCsvLine(
                                             {reader(StringTable.Lookup(-558905756)).ToString,
                                              reader(StringTable.Lookup(-558906243)).ToString,
-                                             sqlValue.ToString,
+                                             saleKey.ToString,
                                              reader(StringTable.Lookup(-558905775)).ToString,
                                              Utilities.NormalizeText(reader(StringTable.Lookup(-558905428)).ToString),
                                              Utilities.NormalizeText(reader(StringTable.Lookup(-558905415)).ToString),
