@@ -1,5 +1,5 @@
-' Stand-in for the loader of the program's hidden method bodies. The bodies are not in the first
-' commit, so nothing is decoded or run: Execute does nothing and Evaluate returns Nothing.
+' Stand-in for the loader of the program's hidden method bodies. The bodies are not part of this
+' source, so nothing is decoded or run: Execute does nothing and Evaluate returns Nothing.
 Friend NotInheritable Class ResourceLoader
 
     Private Shared ReadOnly SharedDispatcher As New Dispatcher()
