@@ -1,4 +1,4 @@
-Partial Public NotInheritable Class ReportSettings
+Public NotInheritable Class ReportSettings
   Implements IDisposable
 
 #Region "Field"
