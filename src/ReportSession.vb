@@ -274,8 +274,8 @@ Partial Public NotInheritable Class CacheCleaner
         ' Icon index 1 goes with the blue theme and index 0 with the gray one.
         SystemHelper.TrayIcon.Icon = SystemHelper.TrayIcons(1)
         ' Recolors only while the form is visible; only the MdiClient background changes.
-        If SystemHelper.AppConfig.Visible Then
-            For Each ctrl As Control In SystemHelper.AppConfig.Controls
+        If SystemHelper.MdiParentForm.Visible Then
+            For Each ctrl As Control In SystemHelper.MdiParentForm.Controls
                 If TypeOf ctrl Is MdiClient Then
                     ctrl.BackColor = Color.FromArgb(35, 147, 211)
                 End If
@@ -285,8 +285,8 @@ Partial Public NotInheritable Class CacheCleaner
 
     Private Shared Sub ApplyGrayTheme()
         SystemHelper.TrayIcon.Icon = SystemHelper.TrayIcons(0)
-        If SystemHelper.AppConfig.Visible Then
-            For Each ctrl As Control In SystemHelper.AppConfig.Controls
+        If SystemHelper.MdiParentForm.Visible Then
+            For Each ctrl As Control In SystemHelper.MdiParentForm.Controls
                 If TypeOf ctrl Is MdiClient Then
                     ctrl.BackColor = Color.FromArgb(171, 171, 171)
                 End If

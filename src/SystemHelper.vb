@@ -31,7 +31,7 @@ Friend Module SystemHelper
 
     Public TrayIcons As Icon()
 
-    Public AppConfig As Form
+    Public MdiParentForm As Form
 
     ''' <summary>
     ''' A stored setting, String.Empty when it is not there; a write saves the settings file.
